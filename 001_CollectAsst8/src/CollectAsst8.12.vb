@@ -505,7 +505,7 @@ Partial Public Class CollectAsst8
                 AddHandler fWin1.UpdateUbarColor, AddressOf ChangeSelectorColor
                 AddHandler fWin1.AddStandardFormat, AddressOf ResetStandardFormats
                 AddHandler fWin1.DisplayWeb, AddressOf ShowWebPage
-                AddHandler fWin1.ReNumber, AddressOf ViewReNumber
+                AddHandler fWin1.ReNumber, AddressOf AutoNumber
                 AddHandler fWin1.UpdateUserMenu, AddressOf UpdateUserList
                 fWin1.Show()
             End If

@@ -103,12 +103,12 @@ Partial Public Class CollectAsst8
 
             If File.Exists(MyGblMainDirectory + "Video\coin.vsd") Or _
                 File.Exists(MyGblMainDirectory + "Video\currency.vsd") Then
-                ' FromFile throws if the image is missing, and the outer catch then abandons the
+                ' OpenRead throws if the image is missing, and the outer catch then abandons the
                 ' rest of Load.
-                Dim cimage As Image = System.Drawing.Image.FromFile(MyGblMainDirectory & "backgroundcoin.jpg")
+                Dim cimage As Image = System.Drawing.Image.FromStream(File.OpenRead(MyGblMainDirectory & "backgroundcoin.jpg"))
                 Me.BackgroundImage = cimage
             Else
-                Dim mimage As Image = System.Drawing.Image.FromFile(MyGblMainDirectory & "backgroundmulti.jpg")
+                Dim mimage As Image = System.Drawing.Image.FromStream(File.OpenRead(MyGblMainDirectory & "backgroundmulti.jpg"))
                 Me.BackgroundImage = mimage
             End If
 

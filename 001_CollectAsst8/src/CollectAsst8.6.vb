@@ -338,7 +338,7 @@ Partial Public Class CollectAsst8
                             AddHandler .UpdateGlobalPreferences, AddressOf UpdateCurrentPreferences
                             AddHandler .UpdateUbarColor, AddressOf ChangeSelectorColor
                             AddHandler .DisplayWeb, AddressOf ShowWebPage
-                            AddHandler .ReNumber, AddressOf ReNumberCurrentCollections
+                            AddHandler .ReNumber, AddressOf AutoNumber
                             AddHandler .UpdateUserMenu, AddressOf UpdateUserList
                             .Show()
                         End With

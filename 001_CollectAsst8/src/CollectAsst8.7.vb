@@ -324,8 +324,8 @@ Partial Public Class CollectAsst8
                     .Version = ActualVersion
                     AddHandler .PrintLabels, AddressOf PrintLabelsStart
                     ' Saved quick searches changed in the search window are reported back through
-                    ' UpdateQuickSearchCommon.
-                    AddHandler .UpdateQuickSearches, AddressOf UpdateQuickSearchCommon
+                    ' UpdateQuickSearches.
+                    AddHandler .UpdateQuickSearches, AddressOf UpdateQuickSearches
                     .CurrentCollectionInfo = MyCollectionInfo
                     .Show()
                 End With
@@ -392,7 +392,7 @@ Partial Public Class CollectAsst8
                     .DisplayMode = "Search"
                     .Version = ActualVersion
                     AddHandler .PrintLabels, AddressOf PrintLabelsStart
-                    AddHandler .UpdateQuickSearches, AddressOf UpdateQuickSearchCommon
+                    AddHandler .UpdateQuickSearches, AddressOf UpdateQuickSearches
                     .CurrentCollectionInfo = MyCollectionInfo
                     ' The wait cursor is shown only while the new search window is opening.
                     Me.Cursor = Cursors.WaitCursor

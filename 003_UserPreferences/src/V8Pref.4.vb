@@ -109,7 +109,7 @@ Partial Public Class V8Pref
             ' keep these assignments ahead of it.
             DBPrefs.MainDir = MainDir
             DBPrefs.FileName = "UserPrefs"
-            DBPrefs.FileExt = ".ms8"
+            DBPrefs.FileExt = ".ms9"
             With DBPrefs
                 .DB_DefaultDBInit()
             End With

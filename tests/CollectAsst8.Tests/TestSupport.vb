@@ -1,0 +1,74 @@
+'Test helpers: a fresh install folder made the current directory, the main window shown through its
+'own start, and modal dialogs (message boxes, font/colour/folder dialogs) answered as they open.
+Public Module TestSupport
+    Public Messages As New List(Of String)
+    Public Answers As New Queue(Of DialogResult)
+    Public DialogAction As Action(Of Form)
+    Private WithEvents DialogTimer As New Timer With {.Interval = 100}
+
+    'Copies the shipped install data from the build folder into a new temp folder and makes it current
+    Public Function NewInstall() As String
+        Dim Source As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim Dir As String = Path.Combine(Path.GetTempPath(), "ca8-" & Guid.NewGuid().ToString("N")) & "/"
+        For Each Folder As String In {"HowTo", "Video"}
+            My.Computer.FileSystem.CopyDirectory(Path.Combine(Source, Folder), Dir & Folder)
+        Next
+        For Each Name As String In {"backgroundcoin.jpg", "backgroundmulti.jpg"}
+            File.Copy(Path.Combine(Source, Name), Dir & Name)
+        Next
+        Directory.CreateDirectory(Dir & "STDDB")
+        Directory.CreateDirectory(Dir & "MyData/My Collections/History")
+        Directory.SetCurrentDirectory(Dir)
+        Messages.Clear()
+        Answers.Clear()
+        DialogAction = Nothing
+        DialogTimer.Start()
+        Return Dir
+    End Function
+
+    Public Function StartMain() As Global.CollectAsst8.CollectAsst8
+        Dim Main As New Global.CollectAsst8.CollectAsst8
+        Main.Show()
+        Application.DoEvents()
+        Return Main
+    End Function
+
+    'Closes every window of the program (and the main window) so the next test starts clean
+    Public Sub CloseAll(ByVal Main As Form)
+        Main.Close()
+        Main.Dispose()
+        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Open.Dispose()
+        Next
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Pump(Optional ByVal Times As Integer = 5)
+        For i As Integer = 1 To Times
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+    End Sub
+
+    Public Function LastMessage() As String
+        If Messages.Count = 0 Then Return ""
+        Return Messages(Messages.Count - 1)
+    End Function
+
+    'Answers each modal dialog: a message box is recorded (its text) and answered with the next queued
+    'answer (OK when none); another dialog goes to DialogAction, or is cancelled.
+    Private Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick
+        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not Open.Modal Then Continue For
+            If Open.GetType().Name = "MessageBoxForm" Then
+                Dim Text As Object = Open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Open)
+                Messages.Add(CStr(Text))
+                Open.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            ElseIf DialogAction IsNot Nothing Then
+                DialogAction(Open)
+            Else
+                Open.DialogResult = DialogResult.Cancel
+            End If
+        Next
+    End Sub
+End Module
