@@ -109,8 +109,6 @@ Namespace Infragistics.Win.UltraWinExplorerBar
             End Set
         End Property
 
-        Public Property Key As String
-
         Public ReadOnly Property Group As UltraExplorerBarGroup
             Get
                 Return Group_
@@ -697,7 +695,7 @@ Namespace Infragistics.Win.UltraWinStatusBar
             MyBar.PerformLayout()
         End Sub
 
-        Public ReadOnly Property Count As Integer
+        Friend ReadOnly Property Count As Integer
             Get
                 Return MyPanels.Count
             End Get

@@ -62,7 +62,6 @@ Namespace Infragistics.Win.UltraWinDataSource
             Columns = New UltraDataColumnsCollection(source)
         End Sub
 
-        Public ReadOnly Property Key As String = "Band 0"
         Public ReadOnly Property Columns As UltraDataColumnsCollection
 
         ''' <summary>Removes all columns, and with them all rows.</summary>
@@ -112,13 +111,13 @@ Namespace Infragistics.Win.UltraWinDataSource
             Return MyColumns.FindIndex(Function(column) String.Equals(column.Key, key, StringComparison.OrdinalIgnoreCase))
         End Function
 
-        Public ReadOnly Property Count As Integer
+        Friend ReadOnly Property Count As Integer
             Get
                 Return MyColumns.Count
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal index As Integer) As UltraDataColumn
+        Friend ReadOnly Property Item(ByVal index As Integer) As UltraDataColumn
             Get
                 Return MyColumns(index)
             End Get
@@ -141,11 +140,11 @@ Namespace Infragistics.Win.UltraWinDataSource
         End Sub
 
         Public Function GetCellValue(ByVal column As Integer) As Object
-            Return Item(Source.Band.Columns(column).Key)
+            Return Item(Source.Band.Columns.Item(column).Key)
         End Function
 
         Public Sub SetCellValue(ByVal column As Integer, ByVal value As Object)
-            Item(Source.Band.Columns(column).Key) = value
+            Item(Source.Band.Columns.Item(column).Key) = value
         End Sub
 
         Default Public Property Item(ByVal columnKey As String) As Object
@@ -277,19 +276,15 @@ Namespace Infragistics.Win.UltraWinGrid
     ''' <summary>Layout description of a band; the data itself comes from the bound source.</summary>
     Public Class UltraGridBand
         Public Sub New(ByVal key As String, ByVal parentIndex As Integer)
-            Me.Key = key
         End Sub
 
-        Public Property Key As String
         Public ReadOnly Property Columns As New List(Of Object)
     End Class
 
     Public Class UltraGridColumn
         Public Sub New(ByVal key As String)
-            Me.Key = key
         End Sub
 
-        Public Property Key As String
         Public Property AutoCompleteMode As AutoCompleteMode
         Public ReadOnly Property Header As New ColumnHeader
     End Class
@@ -318,15 +313,9 @@ Namespace Infragistics.Win.UltraWinGrid
             MyOwner = owner
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return MyOwner.Items.Count
-            End Get
-        End Property
-
         Default Public ReadOnly Property Item(ByVal index As Integer) As UltraGridRow
             Get
-                If index < 0 OrElse index >= Count Then Throw New ArgumentOutOfRangeException("index")
+                If index < 0 OrElse index >= MyOwner.Items.Count Then Throw New ArgumentOutOfRangeException("index")
                 Return New UltraGridRow(index)
             End Get
         End Property
@@ -372,7 +361,7 @@ Namespace Infragistics.Win.UltraWinGrid
             If columnCount <> Me.ColumnCount Then
                 Me.ColumnCount = columnCount
                 For column As Integer = 0 To columnCount - 1
-                    Columns(column).HeaderText = MySource.Band.Columns(column).Key
+                    Columns(column).HeaderText = MySource.Band.Columns.Item(column).Key
                 Next
             End If
             If rowCount <> Me.RowCount Then Me.RowCount = rowCount

@@ -415,13 +415,13 @@ Namespace Infragistics.Win.UltraWinEditors
             MyOwner.BuildButtons()
         End Sub
 
-        Public ReadOnly Property Count As Integer
+        Friend ReadOnly Property Count As Integer
             Get
                 Return MyItems.Count
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal index As Integer) As ValueListItem
+        Friend ReadOnly Property Item(ByVal index As Integer) As ValueListItem
             Get
                 Return MyItems(index)
             End Get
@@ -486,7 +486,7 @@ Namespace Infragistics.Win.UltraWinEditors
             Dim top As Integer = ItemOrigin.Y
             For index As Integer = 0 To Items.Count - 1
                 Dim button As New RadioButton
-                button.Text = Items(index).DisplayText
+                button.Text = Items.Item(index).DisplayText
                 button.Tag = index
                 button.AutoSize = True
                 button.Location = New Point(ItemOrigin.X, top)
