@@ -50,6 +50,39 @@ Public Module TestSupport
         Next
     End Sub
 
+    'Clicks the sidebar header or item showing Text (the explorer bar draws each as a button)
+    Public Sub ClickBar(ByVal Main As Global.CollectAsst8.CollectAsst8, ByVal Text As String)
+        BarButton(Main, Text).PerformClick()
+        Pump()
+    End Sub
+
+    Public Function BarButton(ByVal Main As Global.CollectAsst8.CollectAsst8, ByVal Text As String) As Button
+        Return Main.UBar.Controls.OfType(Of Button)().First(Function(b) b.Text = Text)
+    End Function
+
+    'Sends a key to a control through its own key handling (F2 to rename, Delete, Enter, Escape)
+    Public Sub PressKey(ByVal Target As Control, ByVal Key As Keys)
+        Target.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {New KeyEventArgs(Key)})
+        Pump()
+    End Sub
+
+    'The open MDI child of the given type whose Contents is Contents (or the first one)
+    Public Function Child(Of T As Form)(ByVal Main As Form, Optional ByVal Contents As String = Nothing) As T
+        Return Main.MdiChildren.OfType(Of T)().FirstOrDefault(Function(w) Contents Is Nothing OrElse CType(CObj(w), DisplayWin.DisplayWin).Contents = Contents)
+    End Function
+
+    'Raises an event of a stand-in window with its own button, the values typed into its text box
+    Public Sub RaiseStub(ByVal Win As Form, ByVal EventName As String, ByVal Args As String)
+        Win.Controls.Find("ArgsBox", True)(0).Text = Args
+        CType(Win.Controls.Find("Raise" & EventName, True)(0), Button).PerformClick()
+        Pump()
+    End Sub
+
+    'What a stand-in window shows: its values (Name = value) and the calls it received
+    Public Function StubLines(ByVal Win As Form, ByVal ListName As String) As List(Of String)
+        Return CType(Win.Controls.Find(ListName, True)(0), ListBox).Items.Cast(Of Object).Select(Function(o) CStr(o)).ToList()
+    End Function
+
     Public Function LastMessage() As String
         If Messages.Count = 0 Then Return ""
         Return Messages(Messages.Count - 1)
