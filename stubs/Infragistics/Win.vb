@@ -522,7 +522,8 @@ Namespace Infragistics.Win.UltraWinEditors
     ''' <summary>
     ''' A drop-down list showing one column (DisplayMember, else the first) of the rows of the
     ''' UltraDataSource it is bound to, refilled whenever the data changes. ValueChanged is raised
-    ''' when the text changes by typing, by code or by choosing a row.
+    ''' when the text changes by typing, by code or by choosing a row; SelectionChanged when the
+    ''' chosen row changes.
     ''' </summary>
     Public Class UltraComboEditor
         Inherits ComboBox
@@ -534,6 +535,7 @@ Namespace Infragistics.Win.UltraWinEditors
         Private MyLastText As String = ""
 
         Public Event ValueChanged As EventHandler
+        Public Event SelectionChanged As EventHandler
 
         Public Shadows Property DataSource As Object
             Get
@@ -576,6 +578,7 @@ Namespace Infragistics.Win.UltraWinEditors
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
+            If Not MyFilling AndAlso Not MyInitializing Then RaiseEvent SelectionChanged(Me, EventArgs.Empty)
             ValueMayHaveChanged()
         End Sub
 
