@@ -504,6 +504,72 @@ Partial Public Class V8Pref
         DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
     End Sub
 
+    ''' <summary>
+    ''' Each Select Color button starts the dialog on the stored colour and saves the chosen one
+    ''' only on OK. The side bar and status bar colours go to the main form at once.
+    ''' </summary>
+    Private Sub UBColorUBar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBColorUBar.Click, UBColorU.Click
+        Try
+            ColorDialog1.Color = Color.FromArgb(DBPrefRec.ColorUBar)
+            If ColorDialog1.ShowDialog() = DialogResult.OK Then
+                DBPrefRec.ColorUBar = ColorDialog1.Color.ToArgb()
+                DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+                RaiseEvent UpdateUbarColor(DBPrefRec.ColorUBar, DBPrefRec.ColorStatus)
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub UBcolorTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBcolorTab.Click
+        Try
+            ColorDialog1.Color = Color.FromArgb(DBPrefRec.ColorTabs)
+            If ColorDialog1.ShowDialog() = DialogResult.OK Then
+                DBPrefRec.ColorTabs = ColorDialog1.Color.ToArgb()
+                DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub UBColorStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBColorStatus.Click
+        Try
+            ColorDialog1.Color = Color.FromArgb(DBPrefRec.ColorStatus)
+            If ColorDialog1.ShowDialog() = DialogResult.OK Then
+                DBPrefRec.ColorStatus = ColorDialog1.Color.ToArgb()
+                DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+                RaiseEvent UpdateUbarColor(DBPrefRec.ColorUBar, DBPrefRec.ColorStatus)
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub UBColorPreferences_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBColorPreferences.Click
+        Try
+            ColorDialog1.Color = Color.FromArgb(DBPrefRec.ColorPreferences)
+            If ColorDialog1.ShowDialog() = DialogResult.OK Then
+                DBPrefRec.ColorPreferences = ColorDialog1.Color.ToArgb()
+                DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub UBBlendColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBBlendColor.Click
+        Try
+            ColorDialog1.Color = Color.FromArgb(DBPrefRec.ColorPreferencesBlend)
+            If ColorDialog1.ShowDialog() = DialogResult.OK Then
+                DBPrefRec.ColorPreferencesBlend = ColorDialog1.Color.ToArgb()
+                DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
 
     Private Sub UComboFile_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UComboFile.ValueChanged
         Dim RowC As UltraDataRow

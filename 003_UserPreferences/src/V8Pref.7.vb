@@ -63,6 +63,85 @@ Partial Public Class V8Pref
         UPAdvanced.Visible = False
     End Sub
 
+    Private Sub UBWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBWeb.Click
+        RaiseEvent DisplayWeb(Me, Trim(UTEWebsite.Text))
+    End Sub
+
+    ''' <summary>
+    ''' Renumbering and the transfer are available only while automatic item numbers are on, as
+    ''' LoadCurrentPrefs shows them.
+    ''' </summary>
+    Private Sub UCEActivate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UCEActivate.CheckedChanged
+        If UCEActivate.Checked = True Then
+            UBRenumber.Enabled = True
+            UBHSRec.Enabled = True
+        Else
+            UBRenumber.Enabled = False
+            UBHSRec.Enabled = False
+        End If
+    End Sub
+
+    Private Sub UBSave_Inv_Prefs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBSave_Inv_Prefs.Click
+        Try
+            DBPrefRec.DefAutoPrefix = UOptPrefix.CheckedIndex
+            DBPrefRec.DefAutoID = UCEActivate.Checked
+            DBPrefRec.DefUniqueItemMax = UNENextNumber.Value
+            DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+            RaiseEvent UpdateGlobalPreferences()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The main form opens the inventory code command with the prefix option after its hyphen.
+    ''' </summary>
+    Private Sub UBRenumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBRenumber.Click
+        RaiseEvent ReNumber(UNEStartNumber.Value, UOptPrefix.CheckedIndex)
+    End Sub
+
+    ''' <summary>
+    ''' The transfer copies each item's user assigned number into its inventory code, so the next
+    ''' number stays as it is.
+    ''' </summary>
+    Private Sub UBHSRec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBHSRec.Click
+        RaiseEvent ReNumber(UNENextNumber.Value, "Transfer")
+    End Sub
+
+    Private Sub UBIdentify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBIdentify.Click
+        Try
+            If FDB.ShowDialog() = DialogResult.OK Then
+                OldFolderLocation = FDB.SelectedPath
+                ULOldFolder.Text = OldFolderLocation
+                UBConvertNow.Enabled = True
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The converter reports its progress under the heading of the items to convert.
+    ''' </summary>
+    Private Sub UBConvertNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBConvertNow.Click
+        Dim ConversionAll As New Conversions.ConvertManage
+        Try
+            ConversionAll.NewDirectory = MainDir
+            ConversionAll.OldDirectory = OldFolderLocation
+            ConversionAll.ConvertStandardDatabases = UCESD.Checked
+            ConversionAll.ConvertValueFiles = UCEVF.Checked
+            AddHandler ConversionAll.StatusMessage, AddressOf UpdateConversionStatus
+            ConversionAll.ConvertAll()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub UpdateConversionStatus(ByVal Sender As Object, ByVal StatusMsg As String, ByVal PercentComplete As Integer)
+        UltraLabel36.Text = StatusMsg & " (" & PercentComplete & "%)"
+        UltraLabel36.Refresh()
+    End Sub
+
     Private Sub UltraOptionSet1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltraOptionSet1.ValueChanged
         ' CheckedIndex is -1 when no option is selected, which falls to Case Else and disables Fix
         ' Now.
@@ -142,6 +221,31 @@ Partial Public Class V8Pref
 
     Private Sub UCEContact_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UCEContact.ValueChanged
 
+    End Sub
+
+    ''' <summary>
+    ''' The chosen row's Record column holds the contact's record number in Contacts.ms8.
+    ''' </summary>
+    Private Sub UCEContact_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UCEContact.SelectionChanged
+        Try
+            V8PartyDB.DBFileGet(UDSContacts.Rows(UCEContact.SelectedIndex).GetCellValue(1))
+            V8PartyRecord = V8PartyDB.PartyDBRec
+            UTECompany.Text = Trim(V8PartyRecord.PaCompanyName)
+            UTEContactName.Text = Trim(V8PartyRecord.PaContactName)
+            UTEAddress1.Text = Trim(V8PartyRecord.PaAddress1)
+            UTEAddress2.Text = Trim(V8PartyRecord.PaAddress2)
+            UTECity.Text = Trim(V8PartyRecord.PaCity)
+            UTEState.Text = Trim(V8PartyRecord.PaState)
+            UTECode.Text = Trim(V8PartyRecord.PaCode)
+            UTECountry.Text = Trim(V8PartyRecord.PaCountry)
+            UTEPhoneHome.Text = Trim(V8PartyRecord.PaPhoneHome)
+            UTEPhoneWork.Text = Trim(V8PartyRecord.PaPhoneWork)
+            UTEPhoneCell.Text = Trim(V8PartyRecord.PaPhoneCell)
+            UTEEMail.Text = Trim(V8PartyRecord.PaEMail)
+            UTEWebsite.Text = Trim(V8PartyRecord.PaWebsite)
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     Private Sub UOptGridCapability_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UOptGridCapability.ValueChanged
