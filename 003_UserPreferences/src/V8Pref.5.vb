@@ -148,7 +148,7 @@ Partial Public Class V8Pref
                             ' a path ending in Combos\Coins yields Coins.
                             For j = 1 To Len(MemberName)
                                 myTempdirectory = myTempdirectory & Mid(MemberName, j, 1)
-                                If Mid(MemberName, j, 1) = "\" Then
+                                If Mid(MemberName, j, 1) = IO.Path.DirectorySeparatorChar Then
                                     myTempdirectory = ""
                                 End If
                             Next j
@@ -620,7 +620,7 @@ Partial Public Class V8Pref
                 myTemp = ""
                 For j = 1 To Len(MemberName)
                     myTemp = myTemp & Mid(MemberName, j, 1)
-                    If Mid(MemberName, j, 1) = "\" Then
+                    If Mid(MemberName, j, 1) = IO.Path.DirectorySeparatorChar Then
                         myTemp = ""
                     End If
                 Next j
