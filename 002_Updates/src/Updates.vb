@@ -50,7 +50,7 @@ Public Class Updates
             If File.Exists(MainDir + "Prodkey.txt") Then
                 Try
                     Dim colFields As String()
-                    Dim objReader = My.Computer.FileSystem.OpenTextFieldParser((MainDir + "prodkey.txt"))
+                    Dim objReader = My.Computer.FileSystem.OpenTextFieldParser((MainDir + "Prodkey.txt"))
                     objReader.TextFieldType = FileIO.FieldType.Delimited
                     objReader.Delimiters = New String() {vbTab}
                     Try
