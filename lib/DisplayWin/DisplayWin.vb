@@ -26,12 +26,14 @@ Public Class DisplayWin
         End Set
     End Property
 
+    'Set when the program finds this window open again; a window that hid itself is shown again
     Public Property ReOpen() As Boolean
         Get
             ReOpen = MyReOpen
         End Get
         Set(ByVal Value As Boolean)
             MyReOpen = Value
+            If Value And Not Visible Then Show()
         End Set
     End Property
 

@@ -99,7 +99,7 @@ Public Class UpdatesTests
     End Sub
 
     <Fact>
-    Public Sub U5_DoneHidesAndTheMenuFocusesTheSameWindow()
+    Public Sub U5_DoneHidesAndTheMenuShowsTheSameWindowAgain()
         NewInstall()
         Dim Main = StartMain()
         Try
@@ -110,6 +110,7 @@ Public Class UpdatesTests
             Assert.Same(Win, OpenUpdates(Main))
             Assert.Single(Main.MdiChildren.OfType(Of Updates.Updates)())
             Assert.True(Win.ReOpen)
+            Assert.True(Win.Visible)
             Assert.Equal({NoSubs}, Messages)
         Finally
             CloseAll(Main)
