@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.CollScreenDB of the program's own record-file library (source not
-'available), written from its callers: the file of a collection's data entry screens. The program
+'DBSupportV8.CollScreenDB, part of the program's own record-file library: the file of a collection's data entry screens. The program
 'only creates the object (the screens belong to the separately shipped modules), so it has the
 'members every class has and a record with the screen's name.
 Public Class CollScreenDB

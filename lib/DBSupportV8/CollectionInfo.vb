@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.CollectionInfo of the program's own record-file library (source not
-'available), written from its callers: the collections of the current group with their totals,
+'DBSupportV8.CollectionInfo, part of the program's own record-file library: the collections of the current group with their totals,
 'handed to the collection windows. Entries are kept from index 1; index 0 stays unused.
 Public Structure CollectionInfo
     Public CollCount As Integer

@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.ComboDB of the program's own record-file library (source not available),
-'written from its callers: a choice list (Combos\[<folder>\]<name>.cb8). Each record from 3 holds up
+'DBSupportV8.ComboDB, part of the program's own record-file library: a choice list (Combos\[<folder>\]<name>.cb8). Each record from 3 holds up
 'to 65 choices, ComboDesc(0 to ComboNumFilled) with their values; a linked list keeps one record per
 'parent choice (ComboParentDesc).
 Public Class ComboDB

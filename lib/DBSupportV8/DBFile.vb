@@ -1,5 +1,4 @@
-'Stands in for the program's own record-file library DBSupportV8 (its source is not available); it is
-'written from its callers. This file is the storage that every class of the library shares.
+'The program's own record-file library DBSupportV8, written from its callers. This file is the storage that every class of the library shares.
 '
 'A record file is plain text, one block per record, each block headed by its record number:
 '

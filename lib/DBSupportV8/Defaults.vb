@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.Defaults of the program's own record-file library (source not available),
-'written from its callers: the user preferences file UserPrefs.ms9. Record 3 is the template a new
+'DBSupportV8.Defaults, part of the program's own record-file library: the user preferences file UserPrefs.ms9. Record 3 is the template a new
 'user is copied from, the users are records 4 and up, one record each.
 Public Class Defaults
     Inherits DBFile

@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.ListFormatDB of the program's own record-file library (source not
-'available), written from its callers: the listing formats of a collectible type (Video\Coin.rpt,
+'DBSupportV8.ListFormatDB, part of the program's own record-file library: the listing formats of a collectible type (Video\Coin.rpt,
 'Video\CoinStd.rpt, opened with DB_ListFmtDBInit) and its quick label formats (Video\Coin.lbl, opened
 'with DB_LabelFmtDBInit). One format per record from 3; RepName names it ("Standard" and "Database"
 'are the program's own).

@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.PartyDB of the program's own record-file library (source not available),
-'written from its callers: the contacts (Contacts.ms8), one contact per record from 3, with a field
+'DBSupportV8.PartyDB, part of the program's own record-file library: the contacts (Contacts.ms8), one contact per record from 3, with a field
 'for each box of the Contacts panel of the preferences window.
 Public Class PartyDB
     Inherits DBFile

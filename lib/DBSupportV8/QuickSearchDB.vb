@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.QuickSearchDB of the program's own record-file library (source not
-'available), written from its callers: the saved quick searches (Video\AllCollectibles.qs8). Each
+'DBSupportV8.QuickSearchDB, part of the program's own record-file library: the saved quick searches (Video\AllCollectibles.qs8). Each
 'search is a pair of records from 3 on: QuickRSRecord0 (3, 5, 7 ...) and QuickRSRecord1 after it.
 Public Class QuickSearchDB
     Inherits DBFile

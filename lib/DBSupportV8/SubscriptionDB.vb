@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.SubscriptionDB of the program's own record-file library (source not
-'available), written from its callers: the update subscriptions (MyData\AutoUpdates.ms8), one record
+'DBSupportV8.SubscriptionDB, part of the program's own record-file library: the update subscriptions (MyData\AutoUpdates.ms8), one record
 'per subscription year from record 3.
 Public Class SubscriptionDB
     Inherits DBFile

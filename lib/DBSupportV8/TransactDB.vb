@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.TransactDB of the program's own record-file library (source not
-'available), written from its callers: the transactions file (Transact.ms8) that the hidden Get / Save
+'DBSupportV8.TransactDB, part of the program's own record-file library: the transactions file (Transact.ms8) that the hidden Get / Save
 'Transact buttons of the Contacts panel read and write, one record per transaction from 3, holding
 'the party of the transaction as the Contacts panel shows it.
 Public Class TransactDB

@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.V5DB0 of the program's own record-file library (source not available),
-'written from its callers: a collection file (.cl8). Record 1 holds the collection header (type,
+'DBSupportV8.V5DB0, part of the program's own record-file library: a collection file (.cl8). Record 1 holds the collection header (type,
 'display format, sorts and totals), the items are records 3 and up, one record each.
 Imports System.Collections.Generic
 

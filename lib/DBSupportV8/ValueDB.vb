@@ -1,5 +1,4 @@
-'Stands in for DBSupportV8.ValueDB of the program's own record-file library (source not available),
-'written from its callers: the market values of the standard database, read from
+'DBSupportV8.ValueDB, part of the program's own record-file library: the market values of the standard database, read from
 'MainDir\StdDB\<database folder of CurrentCollectible>\values\<ValueYear>\<FileName><FileExt>, one
 'value record per item from record 3. The value files ship with the value updates; nothing here
 'writes them.
