@@ -342,9 +342,9 @@ Partial Public Class CollectAsst8
                 Case "Collection"
                     ' The item removal is never cancelled. If the delete throws, the error is
                     ' swallowed and the item still leaves the sidebar while the file remains.
-                    CurrentFileName = MyGblDataDirectory & MyCurrentGroupFolder & e.Item.Text & ".cl8"
+                    CurrentFileName = MyGblDataDirectory & MyCurrentGroupFolder & "\" & e.Item.Text & ".cl8"
                 Case Else
-                    CurrentFileName = MyGblDataDirectory & MyCurrentGroupFolder & e.Item.Text & ".cl8"
+                    CurrentFileName = MyGblDataDirectory & MyCurrentGroupFolder & "\" & e.Item.Text & ".cl8"
             End Select
 
             ' Delete the file, User said Delete so we Delete!
