@@ -237,10 +237,19 @@ Namespace Infragistics.Win.UltraWinExplorerBar
                 Return MyContainer
             End Get
             Set(ByVal value As UltraExplorerBarContainerControl)
+                If MyContainer IsNot Nothing Then RemoveHandler MyContainer.Resize, AddressOf Container_Resize
                 MyContainer = value
+                If MyContainer IsNot Nothing Then AddHandler MyContainer.Resize, AddressOf Container_Resize
                 Changed()
             End Set
         End Property
+
+        'The program sizes the container itself (More Actions): the group's area follows its height.
+        Private Sub Container_Resize(ByVal sender As Object, ByVal e As EventArgs)
+            If Bar Is Nothing OrElse Bar.LayingOut Then Return
+            Settings.ContainerHeight = MyContainer.Height
+            Changed()
+        End Sub
 
         Public ReadOnly Property Items As UltraExplorerBarItemsCollection
         Public ReadOnly Property Settings As New GroupSettings
@@ -327,6 +336,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
         Private MyInitializing As Boolean
         Private MyEditBox As EditBox
         Private MyEditView As BarButton
+        Friend LayingOut As Boolean
 
         Public Event ItemClick(ByVal sender As Object, ByVal e As ItemEventArgs)
         Public Event GroupClick(ByVal sender As Object, ByVal e As GroupEventArgs)
@@ -369,6 +379,8 @@ Namespace Infragistics.Win.UltraWinExplorerBar
         ''' <summary>Places the header, container and item buttons of every group.</summary>
         Friend Sub LayoutBar()
             If MyInitializing OrElse Groups Is Nothing Then Return
+            Dim WasLayingOut As Boolean = LayingOut
+            LayingOut = True
             SuspendLayout()
             Dim used As New List(Of Control)
             Dim width As Integer = Math.Max(0, ClientSize.Width - 2 * Gap - SystemInformation.VerticalScrollBarWidth)
@@ -416,6 +428,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
                 End If
             Next
             ResumeLayout()
+            LayingOut = WasLayingOut
         End Sub
 
         Private Function GroupList() As List(Of UltraExplorerBarGroup)

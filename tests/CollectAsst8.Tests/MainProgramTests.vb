@@ -449,4 +449,142 @@ Public Class MainProgramTests
             CloseAll(Main)
         End Try
     End Sub
+    <Fact>
+    Public Sub M9_SidebarHideShowExpand_MoreActionsToggles()
+        Dim Dir As String = NewInstall()
+        Dim Main = StartMain()
+        Try
+            Main.HideToolStripMenuItem.PerformClick()
+            Assert.Equal(0, Main.UBar.Width)
+            Main.ShowToolStripMenuItem.PerformClick()
+            Assert.Equal(205, Main.UBar.Width)
+            Main.ExpandToolStripMenuItem.PerformClick()
+            Assert.Equal(405, Main.UBar.Width)
+            Assert.Equal("<<< Hide Actions", Main.btnMoreActions.Text)
+            Main.btnMoreActions.PerformClick()
+            Pump()
+            Assert.Equal("More Actions >>>", Main.btnMoreActions.Text)
+            Assert.Equal(Main.btnMoreActions.Bottom + 5, Main.UBarContControl.Height)
+            Assert.Equal(Main.UBarContControl.Bottom, BarButton(Main, "My Collections").Top - 13)
+            Main.btnMoreActions.PerformClick()
+            Pump()
+            Assert.Equal("<<< Hide Actions", Main.btnMoreActions.Text)
+            Assert.Equal(Main.Button2.Bottom + 5, Main.UBarContControl.Height)
+        Finally
+            CloseAll(Main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M10_FindMenuOpensTheSearchWindowWithSearchValueAndMode()
+        Dim Dir As String = NewInstall()
+        Dim Searches As New QuickSearchDB With {.MainDir = Dir & "Video/", .FileName = "AllCollectibles", .FileExt = ".qs8"}
+        Searches.DB_QuickSearchDBInit()
+        Searches.AddRec(New QuickSearchDB.QuickRSRecord0 With {.QType = "Search", .QRName = "Proof Sets"}, New QuickSearchDB.QuickRSRecord1)
+        Dim Main = StartMain()
+        Try
+            Main.NewSearchMenuItem.PerformClick()
+            Main.NewSearchMenuItem.PerformClick()
+            Dim Search = Windows(Of DisplayCollect.DisplayCollect)(Main).Single()
+            Assert.Equal({"Search", "DisplayMode = Search", "SelectedSearch = Search"}, {Search.Contents, Shown(Search, "DisplayMode"), Shown(Search, "SelectedSearch")})
+            Search.Close()
+            Main.SavedQuicksearchesToolStripMenuItem.DropDownItems(0).PerformClick()
+            Search = Child(Of DisplayCollect.DisplayCollect)(Main, "Search")
+            Assert.Equal({"SelectedSearch = Proof Sets", "SelectedSearchMode = "}, {Shown(Search, "SelectedSearch"), Shown(Search, "SelectedSearchMode")})
+            Search.Close()
+            Main.UTEStdFindID.Text = "1234"
+            Main.UTEStdFindDate.Text = "1909-S"
+            Main.UTEStdFindInvCode.Text = "INV-7"
+            Main.UTEStdTextBox.Text = "VDB"
+            For Each Find In {Tuple.Create(Main.STdFindIDMenu, "ID # =", "1234"), Tuple.Create(Main.StdFindDateMenu, "Date =", "1909-S"),
+                              Tuple.Create(Main.StdFindInvCodeMenu, "Inventory Code =", "INV-7"), Tuple.Create(Main.StdFindTextMenu, "Find Text =", "VDB"),
+                              Tuple.Create(Main.StdFindDuplicateMenu, "Duplicate of Selected Coin", "0")}
+                Find.Item1.PerformClick()
+                Search = Windows(Of DisplayCollect.DisplayCollect)(Main).Single()
+                Assert.Equal({"SelectedSearch = " & Find.Item2, "SelectedSearchPar = " & Find.Item3, "SelectedSearchMode = StandardMenu"},
+                             {Shown(Search, "SelectedSearch"), Shown(Search, "SelectedSearchPar"), Shown(Search, "SelectedSearchMode")})
+                Search.Close()
+            Next
+        Finally
+            CloseAll(Main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M10_FindButtonSearchesTheOpenCollection_OrOpensANewSearch()
+        Dim Dir As String = NewInstall()
+        Dim Main = StartWithCollections(Dir)
+        Try
+            Main.Button1.PerformClick()
+            Dim Search = Child(Of DisplayCollect.DisplayCollect)(Main, "Search")
+            Assert.Equal("SelectedSearch = Search", Shown(Search, "SelectedSearch"))
+            Search.Close()
+            ClickBar(Main, "A")
+            Dim A = Child(Of DisplayCollect.DisplayCollect)(Main, "A")
+            RaiseStub(A, "UpdateStatus", "A,Coin")
+            Main.Button1.PerformClick()
+            Assert.Equal({"DisplaySortFind(""Find"")", "LoadSearchCollectibles(""Coin"")"}, StubLines(A, "CallsList").Where(Function(l) Not l.StartsWith("raised")))
+            Assert.Single(Main.MdiChildren)
+        Finally
+            CloseAll(Main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M11_PrintMenuCaptionsOpenCollectionReports_PrintButtonPrintsTheOpenCollectionOrAll()
+        Dim Dir As String = NewInstall()
+        Dim Main = StartWithCollections(Dir)
+        Try
+            For Each Caption In {"Selected Collections (Summary)", "Selected Collections (Detailed)", "All Collections (Summary)", "All Collections (Detailed)"}
+                Main.PrintMenuItem.DropDownItems.OfType(Of ToolStripMenuItem).First(Function(i) i.Text = Caption).PerformClick()
+                Dim Report = Windows(Of DisplayCollect.DisplayCollect)(Main).Single()
+                Assert.Equal({"Collection Reports", Caption, "GroupFolder = My Collections"}, {Report.Contents, Report.Text, Shown(Report, "GroupFolder")})
+                Report.Close()
+            Next
+            Main.UBGuideNewCollection.PerformClick()
+            Assert.Equal("All Collections (Detailed)", Child(Of DisplayCollect.DisplayCollect)(Main, "Collection Reports").Text)
+            Main.UBGuideNewCollection.PerformClick()
+            Assert.Single(Main.MdiChildren)
+            ClickBar(Main, "A")
+            Main.UBGuideNewCollection.PerformClick()
+            Assert.Contains("PrintCurrentCollection(""Current Collection"")", StubLines(Child(Of DisplayCollect.DisplayCollect)(Main, "A"), "CallsList"))
+        Finally
+            CloseAll(Main)
+        End Try
+    End Sub
+    'No printer is installed here: one is made known to Mono's printing service (as CUPS would list it)
+    Private Sub InstallPrinter(ByVal Name As String)
+        Dim Service As Type = GetType(Printing.PrinterSettings).Assembly.GetType("System.Drawing.Printing.PrintingServicesUnix")
+        Dim Printers = CType(Service.GetField("installed_printers", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), Hashtable)
+        Dim PrinterType As Type = GetType(Printing.PrinterSettings).Assembly.GetType("System.Drawing.Printing.SysPrn+Printer")
+        Printers(Name) = Activator.CreateInstance(PrinterType, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, New Object() {"", "", "Ready", ""}, Nothing)
+    End Sub
+
+    <Fact>
+    Public Sub M11_SetupPrinterChoicesGoToWindowsOpenedLater()
+        Dim Dir As String = NewInstall()
+        Dim Main = StartWithCollections(Dir)
+        Try
+            Dim Asked As String = ""
+            DialogAction = Sub(Dialog As Form)
+                               Asked = Dialog.Text
+                               InstallPrinter("Office Laser")
+                               With Main.PrintDialog1.PrinterSettings
+                                   .PrinterName = "Office Laser"
+                                   .FromPage = 2
+                                   .ToPage = 5
+                                   .DefaultPageSettings.Landscape = True
+                               End With
+                               Dialog.DialogResult = DialogResult.OK
+                           End Sub
+            Main.SetupPrinterToolStripMenuItem.PerformClick()
+            Assert.Equal("Print", Asked)
+            ClickBar(Main, "A")
+            Dim A = Child(Of DisplayCollect.DisplayCollect)(Main, "A")
+            Assert.Equal({"PrinterName = Office Laser", "PrintPageStart = 2", "PrintPageStop = 5", "PrintOrientation = True"},
+                         {Shown(A, "PrinterName"), Shown(A, "PrintPageStart"), Shown(A, "PrintPageStop"), Shown(A, "PrintOrientation")})
+        Finally
+            CloseAll(Main)
+        End Try
+    End Sub
 End Class
