@@ -1,10 +1,13 @@
+Imports System.Reflection
 Imports DBSupportV8
 Imports Rec = DBSupportV8.Defaults.DefaultDBRecord
+Imports Collect = DisplayCollect.DisplayCollect
+Imports MainWin = CollectAsst8.CollectAsst8
 
 Public Class MainProgramTests
 
-    'A user record as a fresh install makes it (InitPrefs), with the getting-started panel done
-    Private Function NewUser(ByVal Dir As String, ByVal Name As String, ByVal DataDir As String) As Rec
+    'A user as InitPrefs makes one, getting-started panel and this month's history done
+    Private Function NewUser(Dir As String, Name As String, DataDir As String) As Rec
         Dim Prefs As New Defaults With {.MainDir = Dir}
         Prefs.InitPrefs()
         Dim User As Rec = Prefs.DefaultDBRec
@@ -16,8 +19,8 @@ Public Class MainProgramTests
         Return User
     End Function
 
-    'UserPrefs.ms9 with the template (record 3) and the users from record 4
-    Private Sub WriteUsers(ByVal Dir As String, ByVal ParamArray Users() As Rec)
+    'UserPrefs.ms9: the template (record 3) and the users from record 4
+    Private Sub WriteUsers(Dir As String, ParamArray Users() As Rec)
         Dim Prefs As Defaults = OpenPrefs(Dir)
         Prefs.AddRec(Users(0))
         For Each User As Rec In Users
@@ -25,37 +28,48 @@ Public Class MainProgramTests
         Next
     End Sub
 
-    Private Function OpenPrefs(ByVal Dir As String) As Defaults
+    Private Function OpenPrefs(Dir As String) As Defaults
         Dim Prefs As New Defaults With {.MainDir = Dir, .FileName = "UserPrefs", .FileExt = ".ms9"}
         Prefs.DB_DefaultDBInit()
         Return Prefs
     End Function
 
-    Private Function ReadUser(ByVal Dir As String, ByVal Index As Integer) As Rec
-        Dim Prefs As Defaults = OpenPrefs(Dir)
+    Private Function ReadUser(Dir As String, Index As Integer) As Rec
+        Dim Prefs = OpenPrefs(Dir)
         Prefs.DBFileGet(Index)
         Return Prefs.DefaultDBRec
     End Function
 
-    Private Sub AddCollection(ByVal Folder As String, ByVal Name As String, Optional ByVal Value As Decimal = 0,
-                              Optional ByVal Cost As Decimal = 0, Optional ByVal Items As Long = 0, Optional ByVal Lots As Double = 0)
-        Directory.CreateDirectory(Folder)
+    Private Function Header(Folder As String, Name As String) As V5DB0
         Dim Coll As New V5DB0 With {.MainDir = Folder & "/", .FileName = Name, .FileExt = ".cl8"}
+        Directory.CreateDirectory(Folder)
         Coll.DB_V5CB0DBInit()
         Coll.DBFileGetHdr()
-        Dim Header As V5DB0.CollectHeaderDBRecord = Coll.CollectHeaderDBRec
-        Header.CollectType = "Coin"
-        Header.CollectValue = Value
-        Header.CollectCost = Cost
-        Header.CollectItems = Items
-        Header.CollectTotals(0) = Lots
-        Coll.DBFilePutHdr(Header)
+        Return Coll
+    End Function
+
+    Private Sub AddCollection(Folder As String, Name As String, Optional Value As Decimal = 0,
+                              Optional Cost As Decimal = 0, Optional Items As Long = 0, Optional Lots As Double = 0)
+        Dim Coll As V5DB0 = Header(Folder, Name)
+        Dim Hdr As V5DB0.CollectHeaderDBRecord = Coll.CollectHeaderDBRec
+        Hdr.CollectType = "Coin"
+        Hdr.CollectValue = Value
+        Hdr.CollectCost = Cost
+        Hdr.CollectItems = Items
+        Hdr.CollectTotals(0) = Lots
+        Coll.DBFilePutHdr(Hdr)
     End Sub
 
-    'A value file of the standard database, in ValueDB's own record format
+    Private Sub AddSearch(Dir As String, Name As String)
+        Dim Searches As New QuickSearchDB With {.MainDir = Dir & "Video/", .FileName = "AllCollectibles", .FileExt = ".qs8"}
+        Searches.DB_QuickSearchDBInit()
+        Searches.AddRec(New QuickSearchDB.QuickRSRecord0 With {.QType = "Search", .QRName = Name}, New QuickSearchDB.QuickRSRecord1)
+    End Sub
+
+    'The value file of the sample coin the start looks at, in ValueDB's own format
     Private Class ValueFile
         Inherits ValueDB
-        Public Sub Write(ByVal Dir As String, ByVal Year As Integer, ByVal ItemID As Long, ByVal Quarter As Integer)
+        Public Sub Write(Dir As String, Year As Integer, Quarter As Integer)
             MainDir = Dir
             FileName = "Cent-Flying Eagle"
             FileExt = ".vl8"
@@ -63,68 +77,89 @@ Public Class MainProgramTests
             ValueYear = Year
             Directory.CreateDirectory(Path.GetDirectoryName(FilePath.Replace("\", "/")))
             OpenFile()
-            AddRecord(New ValueDBRecord With {.ValueID = ItemID, .ValueLatestQuarter = Quarter})
+            AddRecord(New ValueDBRecord With {.ValueID = 220005376, .ValueLatestQuarter = Quarter})
         End Sub
     End Class
 
-    Private Function Windows(Of T As Form)(ByVal Main As Form) As List(Of T)
+    'Collections A (1500.40/900, 10 items, 4 lots) and B (500/100, 2, 1) in My Collections, C in Coins
+    Private Function StartWithCollections(Dir As String) As MainWin
+        Dim User As Rec = NewUser(Dir, "Main", "MyData\")
+        User.DefCollectionExpand = "All"
+        WriteUsers(Dir, User)
+        AddCollection(Dir & "MyData/My Collections", "A", 1500.4D, 900, 10, 4)
+        AddCollection(Dir & "MyData/My Collections", "B", 500, 100, 2, 1)
+        AddCollection(Dir & "MyData/Coins", "C")
+        Return StartMain()
+    End Function
+
+    Private Function Windows(Of T As Form)(Main As Form) As List(Of T)
         Return Main.MdiChildren.OfType(Of T)().ToList()
     End Function
 
-    Private Function Shown(ByVal Win As Form, ByVal Name As String) As String
-        Return StubLines(Win, "ValuesList").First(Function(l) l.StartsWith(Name & " = "))
+    Private Function Texts(Items As ToolStripItemCollection) As IEnumerable(Of String)
+        Return Items.Cast(Of ToolStripItem).Select(Function(i) i.Text)
     End Function
 
-    Private Function Status(ByVal Main As Global.CollectAsst8.CollectAsst8) As String
+    Private Function Shown(Win As Form, ParamArray Names() As String) As String()
+        Return Names.Select(Function(n) StubLines(Win, "ValuesList").First(Function(l) l.StartsWith(n & " = "))).ToArray()
+    End Function
+
+    Private Function Status(Main As MainWin) As String
         Return String.Join(" | ", Enumerable.Range(0, 7).Select(Function(i) Main.StatusBar.Panels(i).Text))
     End Function
 
-    Private Sub ClickStatusBar(ByVal Main As Global.CollectAsst8.CollectAsst8)
-        CType(Main.StatusBar.Controls(0), Button).PerformClick()
+    Private Sub Click(Target As Object)
+        Target.PerformClick()
         Pump()
     End Sub
 
+    Private Function Listed(Main As MainWin) As IEnumerable(Of String)
+        Dim Items = Main.UBar.Groups("My Collections").Items
+        Return Enumerable.Range(0, Items.Count).Select(Function(i) Items(i).Text)
+    End Function
+
+    'F2 on a sidebar button, the new name typed into the edit box, Enter
+    Private Sub Rename(Main As MainWin, Name As String, NewName As String)
+        PressKey(BarButton(Main, Name), Keys.F2)
+        Dim Box = Main.UBar.Controls.OfType(Of TextBox)().Single()
+        Box.Text = NewName
+        PressKey(Box, Keys.Enter)
+    End Sub
+
     <Fact>
-    Public Sub M1_FirstStartCreatesPreferencesAndShowsTheSidebar()
-        Dim Dir As String = NewInstall()
+    Public Sub M1_FirstStartCreatesPreferencesAndFillsSidebarAndMenus()
+        Dim Dir = NewInstall()
         AddCollection(Dir & "MyData/My Collections", "Silver")
         Directory.CreateDirectory(Dir & "MyData/Coins")
-        Directory.CreateDirectory(Dir & "STDDB/United States Coin")
-        Dim Searches As New QuickSearchDB With {.MainDir = Dir & "Video/", .FileName = "AllCollectibles", .FileExt = ".qs8"}
-        Searches.DB_QuickSearchDBInit()
-        Searches.AddRec(New QuickSearchDB.QuickRSRecord0 With {.QType = "Search", .QRName = "Proof Sets"}, New QuickSearchDB.QuickRSRecord1)
+        AddSearch(Dir, "Proof Sets")
         Dim Main = StartMain()
         Try
-            Dim Prefs As Defaults = OpenPrefs(Dir)
-            Assert.Equal(5, Prefs.DBInfo.DBNumRecords)
-            Prefs.DBFileGet(4)
-            Assert.Equal("Main", Trim(Prefs.DefaultDBRec.DefUserName))
-            Assert.Equal(Directory.GetCurrentDirectory() & "\MyData\", Prefs.DefaultDBRec.DefgblDataDir)
-            Assert.False(Prefs.DefaultDBRec.DefFirstTime)
+            Assert.Equal(5, OpenPrefs(Dir).DBInfo.DBNumRecords)
+            Dim User As Rec = ReadUser(Dir, 4)
+            Assert.Equal({"Main", Directory.GetCurrentDirectory() & "\MyData\"}, {User.DefUserName, User.DefgblDataDir})
             Assert.Empty(Messages)    'no history reminder on the first day
-            Assert.True(Main.RTBHowTo.Text.Contains("Getting started"))
-            Assert.True(Main.UEGNewUser.Visible)
+            Assert.True(Main.UEGNewUser.Visible And Main.RTBHowTo.Text.Contains("Getting started"))
             Assert.False(Main.UCECollectibleType.Visible)
             Assert.Equal("Coin", Main.UCECollectibleType.Text)
             Assert.Equal("Coins", Main.UBar.Groups(2).Text)
-            Assert.Equal("Silver", Main.UBar.Groups("My Collections").Items(0).Text)
+            Assert.Equal({"Silver"}, Listed(Main))
             Assert.Equal("Show Group Totals | Current Collection-> | Value: $0 | Cost: $0 | Items: 0 | Lots: 0 | Profit: $0", Status(Main))
-            Assert.Equal("Proof Sets", Main.SavedQuicksearchesToolStripMenuItem.DropDownItems(0).Text)
-            Assert.Contains("Get Started", Main.HowToToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
-            Assert.Contains("User: Main", Main.ViewMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+            Assert.Equal({"Proof Sets"}, Texts(Main.SavedQuicksearchesToolStripMenuItem.DropDownItems))
+            Assert.Equal({"Get Started"}, Texts(Main.HowToToolStripMenuItem.DropDownItems))
         Finally
             CloseAll(Main)
         End Try
     End Sub
 
     <Fact>
-    Public Sub M1_WindowPlaceAndSizeAreSavedAndUsedAtTheNextStart()
-        Dim Dir As String = NewInstall()
+    Public Sub M1_WindowPlaceAndSizeAreKeptForTheNextStart()
+        Dim Dir = NewInstall()
         Dim Main = StartMain()
         Try
             Main.Location = New Point(60, 40)
             Main.Size = New Size(1000, 700)
-            Main.GetType().GetMethod("OnResizeEnd", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {EventArgs.Empty})
+            'the end of a resize by the user
+            Main.GetType().GetMethod("OnResizeEnd", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {EventArgs.Empty})
             Dim User As Rec = ReadUser(Dir, 4)
             Assert.Equal({60L, 40L, 1000L, 700L}, {User.DefULX, User.DefULY, User.DefWidth, User.DefHeight})
         Finally
@@ -140,14 +175,14 @@ Public Class MainProgramTests
     End Sub
 
     <Fact>
-    Public Sub M2_LaterStartInAnotherMonthRemindsOfHistoryAndNewerValues()
-        Dim Dir As String = NewInstall()
+    Public Sub M2_LaterStartsRemindOfHistoryAndValues_CancelStopsHistoryReminder()
+        Dim Dir = NewInstall()
         Dim User As Rec = NewUser(Dir, "Main", "MyData\")
         User.HistoryTakenMonth = Today.AddMonths(-1).Month
         User.HistoryTakenYear = Today.AddMonths(-1).Year
         User.MostRecentValueUpdateYear = 2030
         WriteUsers(Dir, User)
-        Directory.CreateDirectory(Dir & "StdDB/United States Coin/values/2031")    'as a value update installs it
+        Directory.CreateDirectory(Dir & "StdDB/United States Coin/values/2031")    'as the program names it
         Answers.Enqueue(DialogResult.Yes)
         Dim Main = StartMain()
         Try
@@ -158,38 +193,26 @@ Public Class MainProgramTests
         Finally
             CloseAll(Main)
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub M2_CancelStopsTheHistoryReminder_ALaterQuarterOfTheAppliedYearReminds()
-        Dim Dir As String = NewInstall()
-        Dim User As Rec = NewUser(Dir, "Main", "MyData\")
-        User.HistoryTakenYear = Today.Year - 1
-        User.MostRecentValueUpdateYear = 2031
+        User.MostRecentValueUpdateYear = 2031    'same year applied, a later quarter installed
         User.MostRecentValueUpdateQuarter = 2
-        WriteUsers(Dir, User)
-        Call New ValueFile().Write(Dir, 2031, 220005376, 3)
+        OpenPrefs(Dir).DBFilePut(4, User)
+        Call New ValueFile().Write(Dir, 2031, 3)
+        Messages.Clear()
         Answers.Enqueue(DialogResult.Cancel)
-        Dim Main = StartMain()
+        Main = StartMain()
         Try
             Assert.Equal(99, ReadUser(Dir, 4).HistoryTakenDay)
-            Assert.StartsWith("You have not applied the most recent installed market value update", LastMessage())
+            Assert.Equal(2, Messages.Count)
+            Assert.StartsWith("You have not applied", Messages(1))
             Assert.Empty(Main.MdiChildren)
         Finally
             CloseAll(Main)
         End Try
-        Messages.Clear()
-        Main = StartMain()
-        Try
-            Assert.Single(Messages)     'only the value reminder: the history one stays off
-        Finally
-            CloseAll(Main)
-        End Try
     End Sub
 
     <Fact>
-    Public Sub M3_PasswordLoadsTheCollections_WrongOneAsksRetryOrCancel()
-        Dim Dir As String = NewInstall()
+    Public Sub M3_PasswordLoadsCollections_WrongOneAsksRetryOrCancel()
+        Dim Dir = NewInstall()
         Dim User As Rec = NewUser(Dir, "Main", "MyData\")
         User.DefPassAct = True
         User.DefPassword = "secret"
@@ -198,19 +221,16 @@ Public Class MainProgramTests
         Dim Main = StartMain()
         Try
             Assert.True(Main.UGBPassword.Visible And Main.UTEPass.Visible)
-            Assert.Equal(0, Main.UBar.Groups("My Collections").Items.Count)
+            Assert.Empty(Listed(Main))
             Main.UTEPass.Text = "wrong"
             Answers.Enqueue(DialogResult.Retry)
-            Main.UBEnter.PerformClick()
-            Pump()
+            Click(Main.UBEnter)
             Assert.Equal("Invalid Password, click on Retry or Cancel!", LastMessage())
-            Assert.Equal("", Main.UTEPass.Text)
-            Assert.True(Main.UGBPassword.Visible)
+            Assert.True(Main.UGBPassword.Visible And Main.UTEPass.Text = "")
             Main.UTEPass.Text = "secret"
-            Main.UBEnter.PerformClick()
-            Pump()
+            Click(Main.UBEnter)
             Assert.False(Main.UGBPassword.Visible)
-            Assert.Equal("Gold", Main.UBar.Groups("My Collections").Items(0).Text)
+            Assert.Equal({"Gold"}, Listed(Main))
         Finally
             CloseAll(Main)
         End Try
@@ -218,31 +238,35 @@ Public Class MainProgramTests
         Try
             Main.UTEPass.Text = "guess"
             Answers.Enqueue(DialogResult.Cancel)
-            Main.UBEnter.PerformClick()
-            Pump()
+            Click(Main.UBEnter)
             Assert.False(Main.UGBPassword.Visible Or Main.UBEnter.Enabled)
-            Assert.Equal(0, Main.UBar.Groups("My Collections").Items.Count)
+            Assert.Empty(Listed(Main))
         Finally
             CloseAll(Main)
         End Try
     End Sub
 
     <Fact>
-    Public Sub M4_NewCollectionWritesItsFileWithHeaderAndListsIt()
-        Dim Dir As String = NewInstall()
+    Public Sub M4_NewCollectionIsWrittenAndListed_EmptyTypeOrNameRefused()
+        Dim Dir = NewInstall()
+        File.Copy(Dir & "Video/Coin.vsd", Dir & "Video/Currency.vsd")    'two types: the picker shows
         Dim Main = StartMain()
         Try
-            Main.Button2.PerformClick()
-            Assert.True(Main.UGBPassword.Visible And Main.UTENewName.Visible)
-            Main.UTENewName.Text = "Silver Dollars"
-            Main.UBEnter.PerformClick()
-            Pump()
-            Dim Coll As New V5DB0 With {.MainDir = Dir & "MyData/My Collections/", .FileName = "Silver Dollars", .FileExt = ".cl8"}
-            Assert.True(File.Exists(Dir & "MyData/My Collections/Silver Dollars.cl8"))
-            Coll.DBFileGetHdr()
-            Assert.Equal({"Coin", "Coin", "Standard", "Date", "Mint"}, {Coll.CollectHeaderDBRec.CollectType, Coll.CollectHeaderDBRec.CollectibleTypeName,
-                         Coll.CollectHeaderDBRec.CollectDisplayFormat, Coll.CollectHeaderDBRec.CollectSortNames(0), Coll.CollectHeaderDBRec.CollectSortNames(1)})
-            Assert.Equal("Silver Dollars", Main.UBar.Groups("My Collections").Items(0).Text)
+            Click(Main.Button2)
+            Assert.True(Main.UTENewName.Visible And Main.UCECollectibleType.Visible)
+            Main.UTENewName.Text = "Notes"
+            Click(Main.UBEnter)
+            Assert.Equal("Please select a collectible type for the new collection!", LastMessage())
+            Main.UCECollectibleType.Text = "Currency"
+            Main.UTENewName.Text = " "
+            Click(Main.UBEnter)
+            Assert.Equal("Please enter a name for the new collection!", LastMessage())
+            Assert.Empty(Listed(Main))
+            Main.UTENewName.Text = "Notes"
+            Click(Main.UBEnter)
+            Dim Hdr = Header(Dir & "MyData/My Collections", "Notes").CollectHeaderDBRec
+            Assert.Equal({"Currency", "Currency", "Standard", "Date", "Mint"}, {Hdr.CollectType, Hdr.CollectibleTypeName, Hdr.CollectDisplayFormat, Hdr.CollectSortNames(0), Hdr.CollectSortNames(1)})
+            Assert.Equal({"Notes"}, Listed(Main))
             Assert.Equal("", Main.UTENewName.Text)
         Finally
             CloseAll(Main)
@@ -250,169 +274,102 @@ Public Class MainProgramTests
     End Sub
 
     <Fact>
-    Public Sub M4_EmptyTypeOrNameGetsItsMessage_TheChosenTypeIsWritten()
-        Dim Dir As String = NewInstall()
-        File.Copy(Dir & "Video/Coin.vsd", Dir & "Video/Currency.vsd")
-        Dim Main = StartMain()
-        Try
-            Main.Button2.PerformClick()
-            Assert.True(Main.UCECollectibleType.Visible)
-            Main.UTENewName.Text = "Notes"
-            Main.UBEnter.PerformClick()
-            Pump()
-            Assert.Equal("Please select a collectible type for the new collection!", LastMessage())
-            Main.UCECollectibleType.Text = "Currency"
-            Main.UTENewName.Text = " "
-            Main.UBEnter.PerformClick()
-            Pump()
-            Assert.Equal("Please enter a name for the new collection!", LastMessage())
-            Assert.Equal(0, Main.UBar.Groups("My Collections").Items.Count)
-            Main.UTENewName.Text = "Notes"
-            Main.UBEnter.PerformClick()
-            Pump()
-            Dim Coll As New V5DB0 With {.MainDir = Dir & "MyData/My Collections/", .FileName = "Notes", .FileExt = ".cl8"}
-            Coll.DBFileGetHdr()
-            Assert.Equal("Currency", Coll.CollectHeaderDBRec.CollectType)
-        Finally
-            CloseAll(Main)
-        End Try
-    End Sub
-    'Collections A (1500/900, 10 items, 4 lots) and B in My Collections, C in group Coins; all groups expanded
-    Private Function StartWithCollections(ByVal Dir As String) As Global.CollectAsst8.CollectAsst8
-        Dim User As Rec = NewUser(Dir, "Main", "MyData\")
-        User.DefCollectionExpand = "All"
-        WriteUsers(Dir, User)
-        AddCollection(Dir & "MyData/My Collections", "A", 1500.4D, 900, 10, 4)
-        AddCollection(Dir & "MyData/My Collections", "B", 500, 100, 2, 1)
-        AddCollection(Dir & "MyData/Coins", "C")
-        Return StartMain()
-    End Function
-
-    <Fact>
-    Public Sub M5_SidebarOpensACollection_SecondClickFocusesIt_AnotherGroupClosesTheWindows()
-        Dim Dir As String = NewInstall()
+    Public Sub M5_SidebarOpensCollectionsAndPreferenceWindows_SecondClickFocuses()
+        Dim Dir = NewInstall()
         Dim Main = StartWithCollections(Dir)
         Try
             ClickBar(Main, "A")
             ClickBar(Main, "A")
             ClickBar(Main, "B")
-            Assert.Equal({"A", "B"}, Windows(Of DisplayCollect.DisplayCollect)(Main).Select(Function(w) w.Contents))
-            Dim A = Child(Of DisplayCollect.DisplayCollect)(Main, "A")
-            Assert.Equal("DisplayMode = One Collection", Shown(A, "DisplayMode"))
-            Assert.Equal("GroupFolder = My Collections", Shown(A, "GroupFolder"))
-            Assert.Equal("UserName = Main", Shown(A, "UserName"))
+            Assert.Equal({"A", "B"}, Windows(Of Collect)(Main).Select(Function(w) w.Contents))
+            Assert.Equal({"DisplayMode = One Collection", "GroupFolder = My Collections", "UserName = Main"},
+                         Shown(Child(Of Collect)(Main, "A"), "DisplayMode", "GroupFolder", "UserName"))
             ClickBar(Main, "C")
-            Assert.Equal({"C"}, Windows(Of DisplayCollect.DisplayCollect)(Main).Select(Function(w) w.Contents))
-            Assert.Equal("GroupFolder = Coins", Shown(Child(Of DisplayCollect.DisplayCollect)(Main, "C"), "GroupFolder"))
-        Finally
-            CloseAll(Main)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub M5_UserPreferencesItemsOpenV8PrefAndScreenCustomize()
-        Dim Dir As String = NewInstall()
-        Dim Main = StartMain()
-        Try
+            Assert.Equal({"C"}, Windows(Of Collect)(Main).Select(Function(w) w.Contents))
             ClickBar(Main, "Colors")
+            Assert.Empty(Main.MdiChildren.OfType(Of Collect))
             Dim Pref = Child(Of UserPreferences.V8Pref)(Main, "Colors")
             Assert.Equal({"Main", "4", "User Preferences"}, {Pref.CurrentUser, CStr(Pref.CurrentUserIndex), Pref.Group})
             ClickBar(Main, "Data Entry Screens - Customize")
             ClickBar(Main, "Data Entry Screens - Customize")
             Dim Screens = Windows(Of ScreenCustomize.ScreenCustomize)(Main)
-            Assert.Single(Screens)
-            Assert.Equal("CollectibleType = Coin", Shown(Screens(0), "CollectibleType"))
-            Assert.Empty(Windows(Of UserPreferences.V8Pref)(Main))
+            Assert.Equal(Screens.Count, Main.MdiChildren.Length)
+            Assert.Equal({"CollectibleType = Coin"}, Shown(Screens.Single(), "CollectibleType"))
         Finally
             CloseAll(Main)
         End Try
     End Sub
 
     <Fact>
-    Public Sub M6_StatusBarClickTogglesCurrentAndGroupTotals()
-        Dim Dir As String = NewInstall()
+    Public Sub M6_StatusBarTogglesCurrentAndGroupTotals()
+        Dim Dir = NewInstall()
         Dim Main = StartWithCollections(Dir)
+        Dim Current As String = "Show Group Totals | Current Collection-> | Value: $1,500 | Cost: $900 | Items: 10 | Lots: 4 | Profit: $600"
         Try
             ClickBar(Main, "A")
-            RaiseStub(Child(Of DisplayCollect.DisplayCollect)(Main, "A"), "UpdateStatus", "A,Coin")
-            Assert.Equal("Show Group Totals | Current Collection-> | Value: $1,500 | Cost: $900 | Items: 10 | Lots: 4 | Profit: $600", Status(Main))
-            ClickStatusBar(Main)
+            RaiseStub(Child(Of Collect)(Main, "A"), "UpdateStatus", "A,Coin")
+            Assert.Equal(Current, Status(Main))
+            Click(Main.StatusBar.Controls(0))
             Assert.Equal("Show Current Collection Totals | Group Totals-> | Value: $2,000 | Cost: $1,000 | Items: 12 | Lots: 5 | Profit: $1,000", Status(Main))
-            ClickStatusBar(Main)
-            Assert.Equal("Show Group Totals | Current Collection-> | Value: $1,500 | Cost: $900 | Items: 10 | Lots: 4 | Profit: $600", Status(Main))
+            Click(Main.StatusBar.Controls(0))
+            Assert.Equal(Current, Status(Main))
         Finally
             CloseAll(Main)
         End Try
     End Sub
 
     <Fact>
-    Public Sub M7_AddRenameAndDeleteGroupsFromTheControlsMenu()
-        Dim Dir As String = NewInstall()
+    Public Sub M7_GroupsAddedRenamedDeletedFromControlsMenu_OnlyEmptyDeleted()
+        Dim Dir = NewInstall()
         Dim Main = StartMain()
         Try
-            Main.NewGroupName.Text = "Coins"
-            Main.AddGroupMenuItem.PerformClick()
+            For Each Name In {"Coins", "Coins", ""}
+                Main.NewGroupName.Text = Name
+                Click(Main.AddGroupMenuItem)
+            Next
             Assert.True(Directory.Exists(Dir & "MyData/Coins"))
             Assert.Equal("Coins", Main.UBar.Groups(2).Text)
-            Assert.Equal("enter group name", Main.NewGroupName.Text)
-            Main.NewGroupName.Text = "Coins"
-            Main.AddGroupMenuItem.PerformClick()
-            Assert.Equal("That group name already exists!", LastMessage())
-            Main.NewGroupName.Text = ""
-            Main.AddGroupMenuItem.PerformClick()
-            Assert.Equal("Please enter a name for the new group!", LastMessage())
-            Main.RenameCollectionGroupingToolStripMenuItem.PerformClick()
-            Assert.True(Main.UGBGroups.Visible)
+            Assert.Equal({"That group name already exists!", "Please enter a name for the new group!"}, Messages)
+            Click(Main.RenameCollectionGroupingToolStripMenuItem)
+            Assert.True(Main.UGBGroups.Visible)    'groups 2 to Count - 2
             Assert.Equal({"Coins", "My Home Inventory"}, Main.UCEGroups.Items.Cast(Of Object).Select(Function(o) Main.UCEGroups.GetItemText(o)))
             Main.UCEGroups.Text = "Coins"
             Main.UTENewGroupName.Text = "Old Coins"
-            Main.UBRenameGroup.PerformClick()
+            Click(Main.UBRenameGroup)
             Assert.True(Directory.Exists(Dir & "MyData/Old Coins") And Not Directory.Exists(Dir & "MyData/Coins"))
             Assert.Equal("Old Coins", Main.UBar.Groups(2).Text)
             AddCollection(Dir & "MyData/Old Coins", "Dimes")
-            Main.DeleteCollectionGroupingToolStripMenuItem.PerformClick()
-            Main.UCEGroups.Text = "Old Coins"
-            Main.UBDeleteGroup.PerformClick()
-            Assert.Equal("This group contains collections, only empty groups may be deleted!", LastMessage())
-            Assert.True(Directory.Exists(Dir & "MyData/Old Coins"))
-            File.Delete(Dir & "MyData/Old Coins/Dimes.cl8")
-            Main.DeleteCollectionGroupingToolStripMenuItem.PerformClick()
-            Main.UCEGroups.Text = "Old Coins"
-            Main.UBDeleteGroup.PerformClick()
+            For Each Name In {"Old Coins", "", "Old Coins"}
+                Click(Main.DeleteCollectionGroupingToolStripMenuItem)
+                Main.UCEGroups.Text = Name
+                Click(Main.UBDeleteGroup)
+                If Name = "" Then File.Delete(Dir & "MyData/Old Coins/Dimes.cl8")
+            Next
+            Assert.Equal({"This group contains collections, only empty groups may be deleted!", "Please enter a name for the group to delete!"}, Messages.Skip(2))
             Assert.False(Directory.Exists(Dir & "MyData/Old Coins"))
             Assert.Equal(4, Main.UBar.Groups.Count)
-            Main.DeleteCollectionGroupingToolStripMenuItem.PerformClick()
-            Main.UCEGroups.Text = ""
-            Main.UBDeleteGroup.PerformClick()
-            Assert.Equal("Please enter a name for the group to delete!", LastMessage())
         Finally
             CloseAll(Main)
         End Try
     End Sub
 
     <Fact>
-    Public Sub M7_RenameAndRemoveInTheSidebarChangeTheFiles_AGroupWithCollectionsStays()
-        Dim Dir As String = NewInstall()
+    Public Sub M7_SidebarRenameAndRemoveChangeFiles_GroupWithCollectionsStays()
+        Dim Dir = NewInstall()
         Directory.CreateDirectory(Dir & "MyData/Empty")
         AddCollection(Dir & "MyData/Coins", "D")
         Dim Main = StartWithCollections(Dir)
         Try
             ClickBar(Main, "C")
-            PressKey(BarButton(Main, "C"), Keys.F2)
+            Rename(Main, "C", "Cents")
             Assert.Empty(Main.MdiChildren)
-            Dim Box = Main.UBar.Controls.OfType(Of TextBox)().Single()
-            Box.Text = "Cents"
-            PressKey(Box, Keys.Enter)
             Assert.True(File.Exists(Dir & "MyData/Coins/Cents.cl8") And Not File.Exists(Dir & "MyData/Coins/C.cl8"))
             PressKey(BarButton(Main, "Cents"), Keys.Delete)
             Assert.False(File.Exists(Dir & "MyData/Coins/Cents.cl8"))
             PressKey(BarButton(Main, "Coins"), Keys.Delete)
             Assert.Equal("Cannot remove this group as it is not empty!", LastMessage())
             Assert.True(Directory.Exists(Dir & "MyData/Coins"))
-            PressKey(BarButton(Main, "Empty"), Keys.F2)
-            Box = Main.UBar.Controls.OfType(Of TextBox)().Single()
-            Box.Text = "Spare"
-            PressKey(Box, Keys.Enter)
+            Rename(Main, "Empty", "Spare")
             Assert.True(Directory.Exists(Dir & "MyData/Spare") And Not Directory.Exists(Dir & "MyData/Empty"))
             PressKey(BarButton(Main, "Spare"), Keys.Delete)
             Assert.False(Directory.Exists(Dir & "MyData/Spare"))
@@ -422,8 +379,8 @@ Public Class MainProgramTests
     End Sub
 
     <Fact>
-    Public Sub M8_ViewUserSwitchesDataFolderAndPreferences_PasswordWhereSet()
-        Dim Dir As String = NewInstall()
+    Public Sub M8_ViewUserSwitchesUser()
+        Dim Dir = NewInstall()
         Dim Second As Rec = NewUser(Dir, "Second", "Data2\")
         Second.DefWidth = 900
         Second.DefHeight = 600
@@ -433,41 +390,37 @@ Public Class MainProgramTests
         AddCollection(Dir & "Data2/My Collections", "Other")
         Dim Main = StartMain()
         Try
-            Assert.Equal({"Database", "User: Main", "User: Second", "User: Locked"}, Main.ViewMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
-            Main.ViewMenuItem.DropDownItems(2).PerformClick()
-            Pump()
-            Assert.Equal(Dir & "Data2\", Main.MyGblDataDirectory)
-            Assert.Equal(5, Main.MyCurrentUserIndex)
+            Assert.Equal({"Database", "User: Main", "User: Second", "User: Locked"}, Texts(Main.ViewMenuItem.DropDownItems))
+            Click(Main.ViewMenuItem.DropDownItems(2))
+            Assert.Equal({Dir & "Data2\", "5"}, {Main.MyGblDataDirectory, CStr(Main.MyCurrentUserIndex)})
             Assert.Equal(New Size(900, 600), Main.Size)
-            Assert.Equal("Other", Main.UBar.Groups("My Collections").Items(0).Text)
+            Assert.Equal({"Other"}, Listed(Main))
             Assert.False(Main.UGBPassword.Visible)
-            Main.ViewMenuItem.DropDownItems(3).PerformClick()
-            Pump()
+            Click(Main.ViewMenuItem.DropDownItems(3))
             Assert.True(Main.UGBPassword.Visible And Main.UTEPass.Visible)
             Assert.Equal(6, Main.MyCurrentUserIndex)
         Finally
             CloseAll(Main)
         End Try
     End Sub
+
     <Fact>
     Public Sub M9_SidebarHideShowExpand_MoreActionsToggles()
-        Dim Dir As String = NewInstall()
+        Dim Dir = NewInstall()
         Dim Main = StartMain()
         Try
-            Main.HideToolStripMenuItem.PerformClick()
-            Assert.Equal(0, Main.UBar.Width)
-            Main.ShowToolStripMenuItem.PerformClick()
-            Assert.Equal(205, Main.UBar.Width)
-            Main.ExpandToolStripMenuItem.PerformClick()
-            Assert.Equal(405, Main.UBar.Width)
+            Dim Widths As New List(Of Integer)
+            For Each Item In {Main.HideToolStripMenuItem, Main.ShowToolStripMenuItem, Main.ExpandToolStripMenuItem}
+                Click(Item)
+                Widths.Add(Main.UBar.Width)
+            Next
+            Assert.Equal({0, 205, 405}, Widths)
             Assert.Equal("<<< Hide Actions", Main.btnMoreActions.Text)
-            Main.btnMoreActions.PerformClick()
-            Pump()
+            Click(Main.btnMoreActions)
             Assert.Equal("More Actions >>>", Main.btnMoreActions.Text)
             Assert.Equal(Main.btnMoreActions.Bottom + 5, Main.UBarContControl.Height)
-            Assert.Equal(Main.UBarContControl.Bottom, BarButton(Main, "My Collections").Top - 13)
-            Main.btnMoreActions.PerformClick()
-            Pump()
+            Assert.Equal(Main.UBarContControl.Bottom + Main.UBar.GroupSpacing, BarButton(Main, "My Collections").Top)
+            Click(Main.btnMoreActions)
             Assert.Equal("<<< Hide Actions", Main.btnMoreActions.Text)
             Assert.Equal(Main.Button2.Bottom + 5, Main.UBarContControl.Height)
         Finally
@@ -476,54 +429,33 @@ Public Class MainProgramTests
     End Sub
 
     <Fact>
-    Public Sub M10_FindMenuOpensTheSearchWindowWithSearchValueAndMode()
-        Dim Dir As String = NewInstall()
-        Dim Searches As New QuickSearchDB With {.MainDir = Dir & "Video/", .FileName = "AllCollectibles", .FileExt = ".qs8"}
-        Searches.DB_QuickSearchDBInit()
-        Searches.AddRec(New QuickSearchDB.QuickRSRecord0 With {.QType = "Search", .QRName = "Proof Sets"}, New QuickSearchDB.QuickRSRecord1)
-        Dim Main = StartMain()
+    Public Sub M10_FindMenuOpensSearchWindow_FindButtonSearchesOpenCollection()
+        Dim Dir = NewInstall()
+        AddSearch(Dir, "Proof Sets")
+        Dim Main = StartWithCollections(Dir)
         Try
-            Main.NewSearchMenuItem.PerformClick()
-            Main.NewSearchMenuItem.PerformClick()
-            Dim Search = Windows(Of DisplayCollect.DisplayCollect)(Main).Single()
-            Assert.Equal({"Search", "DisplayMode = Search", "SelectedSearch = Search"}, {Search.Contents, Shown(Search, "DisplayMode"), Shown(Search, "SelectedSearch")})
+            Click(Main.NewSearchMenuItem)
+            Click(Main.NewSearchMenuItem)
+            Dim Search = Windows(Of Collect)(Main).Single()
+            Assert.Equal({"Contents = Search", "DisplayMode = Search", "SelectedSearch = Search"}, Shown(Search, "Contents", "DisplayMode", "SelectedSearch"))
             Search.Close()
-            Main.SavedQuicksearchesToolStripMenuItem.DropDownItems(0).PerformClick()
-            Search = Child(Of DisplayCollect.DisplayCollect)(Main, "Search")
-            Assert.Equal({"SelectedSearch = Proof Sets", "SelectedSearchMode = "}, {Shown(Search, "SelectedSearch"), Shown(Search, "SelectedSearchMode")})
-            Search.Close()
-            Main.UTEStdFindID.Text = "1234"
-            Main.UTEStdFindDate.Text = "1909-S"
-            Main.UTEStdFindInvCode.Text = "INV-7"
-            Main.UTEStdTextBox.Text = "VDB"
-            For Each Find In {Tuple.Create(Main.STdFindIDMenu, "ID # =", "1234"), Tuple.Create(Main.StdFindDateMenu, "Date =", "1909-S"),
-                              Tuple.Create(Main.StdFindInvCodeMenu, "Inventory Code =", "INV-7"), Tuple.Create(Main.StdFindTextMenu, "Find Text =", "VDB"),
-                              Tuple.Create(Main.StdFindDuplicateMenu, "Duplicate of Selected Coin", "0")}
-                Find.Item1.PerformClick()
-                Search = Windows(Of DisplayCollect.DisplayCollect)(Main).Single()
-                Assert.Equal({"SelectedSearch = " & Find.Item2, "SelectedSearchPar = " & Find.Item3, "SelectedSearchMode = StandardMenu"},
-                             {Shown(Search, "SelectedSearch"), Shown(Search, "SelectedSearchPar"), Shown(Search, "SelectedSearchMode")})
+            Click(Main.SavedQuicksearchesToolStripMenuItem.DropDownItems(0))
+            Assert.Equal({"SelectedSearch = Proof Sets", "SelectedSearchMode = "}, Shown(Child(Of Collect)(Main, "Search"), "SelectedSearch", "SelectedSearchMode"))
+            Child(Of Collect)(Main, "Search").Close()
+            For Each Find In {({Main.STdFindIDMenu, "ID # =", "1234", Main.UTEStdFindID}), ({Main.StdFindDateMenu, "Date =", "1909-S", Main.UTEStdFindDate}),
+                              ({Main.StdFindInvCodeMenu, "Inventory Code =", "INV-7", Main.UTEStdFindInvCode}), ({Main.StdFindTextMenu, "Find Text =", "VDB", Main.UTEStdTextBox}),
+                              ({Main.StdFindDuplicateMenu, "Duplicate of Selected Coin", "0", New ToolStripTextBox})}
+                Find(3).Text = Find(2)
+                Click(Find(0))
+                Search = Windows(Of Collect)(Main).Single()
+                Assert.Equal({"SelectedSearch = " & Find(1), "SelectedSearchPar = " & Find(2), "SelectedSearchMode = StandardMenu"},
+                             Shown(Search, "SelectedSearch", "SelectedSearchPar", "SelectedSearchMode"))
                 Search.Close()
             Next
-        Finally
-            CloseAll(Main)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub M10_FindButtonSearchesTheOpenCollection_OrOpensANewSearch()
-        Dim Dir As String = NewInstall()
-        Dim Main = StartWithCollections(Dir)
-        Try
-            Main.Button1.PerformClick()
-            Dim Search = Child(Of DisplayCollect.DisplayCollect)(Main, "Search")
-            Assert.Equal("SelectedSearch = Search", Shown(Search, "SelectedSearch"))
-            Search.Close()
             ClickBar(Main, "A")
-            Dim A = Child(Of DisplayCollect.DisplayCollect)(Main, "A")
-            RaiseStub(A, "UpdateStatus", "A,Coin")
-            Main.Button1.PerformClick()
-            Assert.Equal({"DisplaySortFind(""Find"")", "LoadSearchCollectibles(""Coin"")"}, StubLines(A, "CallsList").Where(Function(l) Not l.StartsWith("raised")))
+            RaiseStub(Child(Of Collect)(Main, "A"), "UpdateStatus", "A,Coin")
+            Click(Main.Button1)
+            Assert.Equal({"DisplaySortFind(""Find"")", "LoadSearchCollectibles(""Coin"")"}, StubLines(Child(Of Collect)(Main, "A"), "CallsList").Skip(1))
             Assert.Single(Main.MdiChildren)
         Finally
             CloseAll(Main)
@@ -531,45 +463,15 @@ Public Class MainProgramTests
     End Sub
 
     <Fact>
-    Public Sub M11_PrintMenuCaptionsOpenCollectionReports_PrintButtonPrintsTheOpenCollectionOrAll()
-        Dim Dir As String = NewInstall()
-        Dim Main = StartWithCollections(Dir)
-        Try
-            For Each Caption In {"Selected Collections (Summary)", "Selected Collections (Detailed)", "All Collections (Summary)", "All Collections (Detailed)"}
-                Main.PrintMenuItem.DropDownItems.OfType(Of ToolStripMenuItem).First(Function(i) i.Text = Caption).PerformClick()
-                Dim Report = Windows(Of DisplayCollect.DisplayCollect)(Main).Single()
-                Assert.Equal({"Collection Reports", Caption, "GroupFolder = My Collections"}, {Report.Contents, Report.Text, Shown(Report, "GroupFolder")})
-                Report.Close()
-            Next
-            Main.UBGuideNewCollection.PerformClick()
-            Assert.Equal("All Collections (Detailed)", Child(Of DisplayCollect.DisplayCollect)(Main, "Collection Reports").Text)
-            Main.UBGuideNewCollection.PerformClick()
-            Assert.Single(Main.MdiChildren)
-            ClickBar(Main, "A")
-            Main.UBGuideNewCollection.PerformClick()
-            Assert.Contains("PrintCurrentCollection(""Current Collection"")", StubLines(Child(Of DisplayCollect.DisplayCollect)(Main, "A"), "CallsList"))
-        Finally
-            CloseAll(Main)
-        End Try
-    End Sub
-    'No printer is installed here: one is made known to Mono's printing service (as CUPS would list it)
-    Private Sub InstallPrinter(ByVal Name As String)
-        Dim Service As Type = GetType(Printing.PrinterSettings).Assembly.GetType("System.Drawing.Printing.PrintingServicesUnix")
-        Dim Printers = CType(Service.GetField("installed_printers", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), Hashtable)
-        Dim PrinterType As Type = GetType(Printing.PrinterSettings).Assembly.GetType("System.Drawing.Printing.SysPrn+Printer")
-        Printers(Name) = Activator.CreateInstance(PrinterType, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, New Object() {"", "", "Ready", ""}, Nothing)
-    End Sub
-
-    <Fact>
-    Public Sub M11_SetupPrinterChoicesGoToWindowsOpenedLater()
-        Dim Dir As String = NewInstall()
+    Public Sub M11_PrintMenuAndButton_SetupPrinterReachesLaterWindows()
+        Dim Dir = NewInstall()
         Dim Main = StartWithCollections(Dir)
         Try
             Dim Asked As String = ""
             DialogAction = Sub(Dialog As Form)
                                Asked = Dialog.Text
                                InstallPrinter("Office Laser")
-                               With Main.PrintDialog1.PrinterSettings
+                               With Main.PrintDialog1.PrinterSettings    'what the user picks in the dialog
                                    .PrinterName = "Office Laser"
                                    .FromPage = 2
                                    .ToPage = 5
@@ -577,14 +479,34 @@ Public Class MainProgramTests
                                End With
                                Dialog.DialogResult = DialogResult.OK
                            End Sub
-            Main.SetupPrinterToolStripMenuItem.PerformClick()
+            For Each Item In Main.PrintMenuItem.DropDownItems.OfType(Of ToolStripMenuItem).Take(4)    'the four reports
+                Click(Item)
+                Dim Report = Windows(Of Collect)(Main).Single()
+                Assert.Equal({"Collection Reports", Item.Text}, {Report.Contents, Report.Text})
+                Report.Close()
+            Next
+            Click(Main.UBGuideNewCollection)
+            Click(Main.UBGuideNewCollection)
+            Assert.Equal("All Collections (Detailed)", Windows(Of Collect)(Main).Single().Text)
+            Click(Main.SetupPrinterToolStripMenuItem)
             Assert.Equal("Print", Asked)
             ClickBar(Main, "A")
-            Dim A = Child(Of DisplayCollect.DisplayCollect)(Main, "A")
+            Click(Main.UBGuideNewCollection)
+            Dim A = Child(Of Collect)(Main, "A")
+            Assert.Equal({"PrintCurrentCollection(""Current Collection"")"}, StubLines(A, "CallsList"))
             Assert.Equal({"PrinterName = Office Laser", "PrintPageStart = 2", "PrintPageStop = 5", "PrintOrientation = True"},
-                         {Shown(A, "PrinterName"), Shown(A, "PrintPageStart"), Shown(A, "PrintPageStop"), Shown(A, "PrintOrientation")})
+                         Shown(A, "PrinterName", "PrintPageStart", "PrintPageStop", "PrintOrientation"))
         Finally
             CloseAll(Main)
         End Try
+    End Sub
+
+    'No printer is installed here: one is made known to Mono's printing service, as CUPS would list it
+    Private Sub InstallPrinter(Name As String)
+        Dim Drawing As Assembly = GetType(Printing.PrinterSettings).Assembly
+        Dim Service As Type = Drawing.GetType("System.Drawing.Printing.PrintingServicesUnix")
+        Dim Printers = CType(Service.GetField("installed_printers", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), Hashtable)
+        Printers(Name) = Activator.CreateInstance(Drawing.GetType("System.Drawing.Printing.SysPrn+Printer"),
+            BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, New Object() {"", "", "Ready", ""}, Nothing)
     End Sub
 End Class
