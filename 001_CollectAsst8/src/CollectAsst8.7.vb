@@ -120,7 +120,7 @@ Partial Public Class CollectAsst8
                 Dim TestDisplay As DisplayWin.DisplayWin
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
-                    If TestDisplay.CheckContents("Collections Summary and History") = True Then
+                    If TestDisplay.CheckContents("Collection History and Summary") = True Then
                         TmpForm = CType(frm, Form)
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
@@ -227,7 +227,7 @@ Partial Public Class CollectAsst8
                 With ProtectForm
                     .MdiParent = Me
                     .Text = "Backup and Restore"
-                    .Contents = "Backup and Rectore"
+                    .Contents = "Backup and Restore"
                     .Group = "Menu"
                     .ReOpen = False
                     .GroupFolder = MyCurrentGroupFolder
