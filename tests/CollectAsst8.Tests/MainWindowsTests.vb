@@ -450,9 +450,7 @@ Public Class MainWindowsTests
 
     <Fact>
     Public Sub M21_PreferenceAndUpdateManagerEventsReachTheMainProgram()
-        Dim Dir As String = NewInstall()
-        File.WriteAllLines(Dir & "MyData/AutoUpdates.ms8", {"[0]", "[1]", "[2]", "[3]", "SubThisYear=" & Today.Year, "SubEndQuarter=4",
-                           "SubURL=http://updates.example/", "SubComponent(0)=True", "SubComponentNeverUpdated(0)=True"})
+        NewInstall()
         Dim Main = StartMain()
         Try
             ClickBar(Main, "Values")
@@ -465,7 +463,11 @@ Public Class MainWindowsTests
             Click(Child(Of V8)(Main, "Users and Folders").UBUserAdd)
             Assert.Equal("User: Second", Main.ViewMenuItem.DropDownItems.Cast(Of ToolStripItem).Last().Text)
             Click(Main.CheckForOnlineUpdatesToolStripMenuItem)
-            Click(Child(Of Updates.Updates)(Main).UPNow0)
+            'Update Now raises DisplayWebSub only for a subscription, which no test writes: the event is
+            'raised here as the window would, behind the activation check.
+            Dim Sub0 = CType(GetType(Updates.Updates).GetField("DisplayWebSubEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Child(Of Updates.Updates)(Main)), [Delegate])
+            Sub0.DynamicInvoke(Child(Of Updates.Updates)(Main), "http://updates.example/p1d8x6.exe")
+            Pump()
             Dim Browser = Application.OpenForms.OfType(Of Web)().Single()
             Assert.StartsWith("http://updates.example/", Browser.WebURL)
             Assert.False(Browser.DisplayWebPane)

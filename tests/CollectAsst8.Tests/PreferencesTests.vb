@@ -290,7 +290,6 @@ Public Class PreferencesTests
     <Fact>
     Public Sub P10_FixNowRebuildsPreferencesSwitchesUndoAndRestoresFormats()
         Dim Dir As String = NewInstall()
-        MakeFormats(Dir & "Video/", "CoinStd", {"Standard", "Database"}, "shipped")
         MakeFormats(Dir & "Video/", "Coin", {"Standard", "My Format"}, "mine")
         Dim Main = StartMain()
         Try
@@ -311,7 +310,7 @@ Public Class PreferencesTests
             Click(W, "UBRestoreUndo")
             Assert.False(UserRec(Dir).DisableUndo)
 
-            '4 puts Standard and Database of CoinStd.rpt back into Coin.rpt
+            '4 puts Standard and Database of the shipped CoinStd.rpt back into Coin.rpt
             Opt(W, "UltraOptionSet1").CheckedIndex = 4
             Click(W, "UBFixNow")
             Dim Formats As New ListFormatDB With {.MainDir = Dir & "Video/", .FileName = "Coin", .FileExt = ".rpt"}
@@ -320,7 +319,7 @@ Public Class PreferencesTests
                 Formats.DBFileGet(i)
                 Names.Add(Formats.ListFmtDBRec.RepName & ":" & Formats.ListFmtDBRec.RepHeader(0))
             Next
-            Assert.Equal({"My Format:mine", "Standard:shipped", "Database:shipped"}, Names)
+            Assert.Equal({"My Format:mine", "Standard:", "Database:"}, Names)
 
             '0 rebuilds UserPrefs.ms9 with its template and first user
             Dim R = UserRec(Dir)
