@@ -509,66 +509,38 @@ Partial Public Class V8Pref
     ''' only on OK. The side bar and status bar colours go to the main form at once.
     ''' </summary>
     Private Sub UBColorUBar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBColorUBar.Click, UBColorU.Click
-        Try
-            ColorDialog1.Color = Color.FromArgb(DBPrefRec.ColorUBar)
-            If ColorDialog1.ShowDialog() = DialogResult.OK Then
-                DBPrefRec.ColorUBar = ColorDialog1.Color.ToArgb()
-                DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
-                RaiseEvent UpdateUbarColor(DBPrefRec.ColorUBar, DBPrefRec.ColorStatus)
-            End If
-        Catch ex As Exception
-
-        End Try
-    End Sub
-
-    Private Sub UBcolorTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBcolorTab.Click
-        Try
-            ColorDialog1.Color = Color.FromArgb(DBPrefRec.ColorTabs)
-            If ColorDialog1.ShowDialog() = DialogResult.OK Then
-                DBPrefRec.ColorTabs = ColorDialog1.Color.ToArgb()
-                DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
-            End If
-        Catch ex As Exception
-
-        End Try
+        If PickColor(DBPrefRec.ColorUBar) Then RaiseEvent UpdateUbarColor(DBPrefRec.ColorUBar, DBPrefRec.ColorStatus)
     End Sub
 
     Private Sub UBColorStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBColorStatus.Click
-        Try
-            ColorDialog1.Color = Color.FromArgb(DBPrefRec.ColorStatus)
-            If ColorDialog1.ShowDialog() = DialogResult.OK Then
-                DBPrefRec.ColorStatus = ColorDialog1.Color.ToArgb()
-                DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
-                RaiseEvent UpdateUbarColor(DBPrefRec.ColorUBar, DBPrefRec.ColorStatus)
-            End If
-        Catch ex As Exception
+        If PickColor(DBPrefRec.ColorStatus) Then RaiseEvent UpdateUbarColor(DBPrefRec.ColorUBar, DBPrefRec.ColorStatus)
+    End Sub
 
-        End Try
+    Private Sub UBcolorTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBcolorTab.Click
+        PickColor(DBPrefRec.ColorTabs)
     End Sub
 
     Private Sub UBColorPreferences_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBColorPreferences.Click
-        Try
-            ColorDialog1.Color = Color.FromArgb(DBPrefRec.ColorPreferences)
-            If ColorDialog1.ShowDialog() = DialogResult.OK Then
-                DBPrefRec.ColorPreferences = ColorDialog1.Color.ToArgb()
-                DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
-            End If
-        Catch ex As Exception
-
-        End Try
+        PickColor(DBPrefRec.ColorPreferences)
     End Sub
 
     Private Sub UBBlendColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBBlendColor.Click
+        PickColor(DBPrefRec.ColorPreferencesBlend)
+    End Sub
+
+    'Opens ColorDialog1 on the stored colour; on OK the chosen one is stored and the user's record saved
+    Private Function PickColor(ByRef StoredColor As Integer) As Boolean
         Try
-            ColorDialog1.Color = Color.FromArgb(DBPrefRec.ColorPreferencesBlend)
+            ColorDialog1.Color = Color.FromArgb(StoredColor)
             If ColorDialog1.ShowDialog() = DialogResult.OK Then
-                DBPrefRec.ColorPreferencesBlend = ColorDialog1.Color.ToArgb()
+                StoredColor = ColorDialog1.Color.ToArgb()
                 DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+                PickColor = True
             End If
         Catch ex As Exception
 
         End Try
-    End Sub
+    End Function
 
 
     Private Sub UComboFile_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UComboFile.ValueChanged

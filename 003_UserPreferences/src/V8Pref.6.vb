@@ -405,20 +405,7 @@ Partial Public Class V8Pref
     ''' </summary>
     Private Sub UBAddContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBAddContact.Click
         Try
-            V8PartyRecord.PaCompanyName = UTECompany.Text
-            V8PartyRecord.PaContactName = UTEContactName.Text
-            V8PartyRecord.PaAddress1 = UTEAddress1.Text
-            V8PartyRecord.PaAddress2 = UTEAddress2.Text
-            V8PartyRecord.PaCity = UTECity.Text
-            V8PartyRecord.PaState = UTEState.Text
-            V8PartyRecord.PaCode = UTECode.Text
-            V8PartyRecord.PaCountry = UTECountry.Text
-            V8PartyRecord.PaPhoneHome = UTEPhoneHome.Text
-            V8PartyRecord.PaPhoneWork = UTEPhoneWork.Text
-            V8PartyRecord.PaPhoneCell = UTEPhoneCell.Text
-            V8PartyRecord.PaEMail = UTEEMail.Text
-            V8PartyRecord.PaWebsite = UTEWebsite.Text
-            V8PartyDB.AddRec(V8PartyRecord)
+            V8PartyDB.AddRec(ContactOnPanel())
             LoadCurrentPrefs()
         Catch ex As Exception
 
@@ -427,25 +414,29 @@ Partial Public Class V8Pref
 
     Private Sub UBModifyContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBModifyContact.Click
         Try
-            V8PartyRecord.PaCompanyName = UTECompany.Text
-            V8PartyRecord.PaContactName = UTEContactName.Text
-            V8PartyRecord.PaAddress1 = UTEAddress1.Text
-            V8PartyRecord.PaAddress2 = UTEAddress2.Text
-            V8PartyRecord.PaCity = UTECity.Text
-            V8PartyRecord.PaState = UTEState.Text
-            V8PartyRecord.PaCode = UTECode.Text
-            V8PartyRecord.PaCountry = UTECountry.Text
-            V8PartyRecord.PaPhoneHome = UTEPhoneHome.Text
-            V8PartyRecord.PaPhoneWork = UTEPhoneWork.Text
-            V8PartyRecord.PaPhoneCell = UTEPhoneCell.Text
-            V8PartyRecord.PaEMail = UTEEMail.Text
-            V8PartyRecord.PaWebsite = UTEWebsite.Text
-            V8PartyDB.DBFilePut(UDSContacts.Rows(UCEContact.SelectedIndex).GetCellValue(1), V8PartyRecord)
+            V8PartyDB.DBFilePut(UDSContacts.Rows(UCEContact.SelectedIndex).GetCellValue(1), ContactOnPanel())
             LoadCurrentPrefs()
         Catch ex As Exception
 
         End Try
     End Sub
+
+    'The contact as the panel's boxes show it
+    Private Function ContactOnPanel() As PartyDB.PartyDBRecord
+        ContactOnPanel.PaCompanyName = UTECompany.Text
+        ContactOnPanel.PaContactName = UTEContactName.Text
+        ContactOnPanel.PaAddress1 = UTEAddress1.Text
+        ContactOnPanel.PaAddress2 = UTEAddress2.Text
+        ContactOnPanel.PaCity = UTECity.Text
+        ContactOnPanel.PaState = UTEState.Text
+        ContactOnPanel.PaCode = UTECode.Text
+        ContactOnPanel.PaCountry = UTECountry.Text
+        ContactOnPanel.PaPhoneHome = UTEPhoneHome.Text
+        ContactOnPanel.PaPhoneWork = UTEPhoneWork.Text
+        ContactOnPanel.PaPhoneCell = UTEPhoneCell.Text
+        ContactOnPanel.PaEMail = UTEEMail.Text
+        ContactOnPanel.PaWebsite = UTEWebsite.Text
+    End Function
 
     Private Sub UBDeleteContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBDeleteContact.Click
         Try
@@ -457,23 +448,13 @@ Partial Public Class V8Pref
     End Sub
 
     ''' <summary>
-    ''' Save Transact adds the party on the panel to Transact.ms8; Get Transact shows the last one.
+    ''' Save Transact adds the party on the panel (its company and contact) to Transact.ms8; Get
+    ''' Transact shows the last one.
     ''' </summary>
     Private Sub UBSaveTransact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBSaveTransact.Click
         Try
             V8TransactRecord.TrCompanyName = UTECompany.Text
             V8TransactRecord.TrContactName = UTEContactName.Text
-            V8TransactRecord.TrAddress1 = UTEAddress1.Text
-            V8TransactRecord.TrAddress2 = UTEAddress2.Text
-            V8TransactRecord.TrCity = UTECity.Text
-            V8TransactRecord.TrState = UTEState.Text
-            V8TransactRecord.TrCode = UTECode.Text
-            V8TransactRecord.TrCountry = UTECountry.Text
-            V8TransactRecord.TrPhoneHome = UTEPhoneHome.Text
-            V8TransactRecord.TrPhoneWork = UTEPhoneWork.Text
-            V8TransactRecord.TrPhoneCell = UTEPhoneCell.Text
-            V8TransactRecord.TrEMail = UTEEMail.Text
-            V8TransactRecord.TrWebsite = UTEWebsite.Text
             V8TransactDB.AddRec(V8TransactRecord)
         Catch ex As Exception
 
@@ -487,17 +468,6 @@ Partial Public Class V8Pref
                 V8TransactRecord = V8TransactDB.TransactDBRec
                 UTECompany.Text = Trim(V8TransactRecord.TrCompanyName)
                 UTEContactName.Text = Trim(V8TransactRecord.TrContactName)
-                UTEAddress1.Text = Trim(V8TransactRecord.TrAddress1)
-                UTEAddress2.Text = Trim(V8TransactRecord.TrAddress2)
-                UTECity.Text = Trim(V8TransactRecord.TrCity)
-                UTEState.Text = Trim(V8TransactRecord.TrState)
-                UTECode.Text = Trim(V8TransactRecord.TrCode)
-                UTECountry.Text = Trim(V8TransactRecord.TrCountry)
-                UTEPhoneHome.Text = Trim(V8TransactRecord.TrPhoneHome)
-                UTEPhoneWork.Text = Trim(V8TransactRecord.TrPhoneWork)
-                UTEPhoneCell.Text = Trim(V8TransactRecord.TrPhoneCell)
-                UTEEMail.Text = Trim(V8TransactRecord.TrEMail)
-                UTEWebsite.Text = Trim(V8TransactRecord.TrWebsite)
             End If
         Catch ex As Exception
 

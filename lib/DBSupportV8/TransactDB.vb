@@ -1,23 +1,12 @@
 'DBSupportV8.TransactDB, part of the program's own record-file library: the transactions file (Transact.ms8) that the hidden Get / Save
 'Transact buttons of the Contacts panel read and write, one record per transaction from 3, holding
-'the party of the transaction as the Contacts panel shows it.
+'the party of the transaction (company and contact) as the Contacts panel shows it.
 Public Class TransactDB
     Inherits DBFile
 
     Public Structure TransactDBRecord
         Public TrCompanyName As String
         Public TrContactName As String
-        Public TrAddress1 As String
-        Public TrAddress2 As String
-        Public TrCity As String
-        Public TrState As String
-        Public TrCode As String
-        Public TrCountry As String
-        Public TrPhoneHome As String
-        Public TrPhoneWork As String
-        Public TrPhoneCell As String
-        Public TrEMail As String
-        Public TrWebsite As String
     End Structure
 
     Private MyTransactDBRec As TransactDBRecord

@@ -87,7 +87,7 @@ Public Class PreferencesHandlersTests
             Assert.Equal("Coin Shop", Pref.UTECompany.Text)
             Dim Transact As New DBSupportV8.TransactDB With {.MainDir = Dir, .FileName = "Transact", .FileExt = ".ms8"}
             Transact.DBFileGet(3)
-            Assert.Equal("Boston", Transact.TransactDBRec.TrCity)
+            Assert.Equal("Coin Shop", Transact.TransactDBRec.TrCompanyName)
         Finally
             CloseAll(Main)
         End Try
