@@ -21,24 +21,12 @@ Public Class MainProgramTests
 
     'UserPrefs.ms9: the template (record 3) and the users from record 4
     Private Sub WriteUsers(Dir As String, ParamArray Users() As Rec)
-        Dim Prefs As Defaults = OpenPrefs(Dir)
+        Dim Prefs As Defaults = UserPrefs(Dir)
         Prefs.AddRec(Users(0))
         For Each User As Rec In Users
             Prefs.AddRec(User)
         Next
     End Sub
-
-    Private Function OpenPrefs(Dir As String) As Defaults
-        Dim Prefs As New Defaults With {.MainDir = Dir, .FileName = "UserPrefs", .FileExt = ".ms9"}
-        Prefs.DB_DefaultDBInit()
-        Return Prefs
-    End Function
-
-    Private Function ReadUser(Dir As String, Index As Integer) As Rec
-        Dim Prefs = OpenPrefs(Dir)
-        Prefs.DBFileGet(Index)
-        Return Prefs.DefaultDBRec
-    End Function
 
     Private Function Header(Folder As String, Name As String) As V5DB0
         Dim Coll As New V5DB0 With {.MainDir = Folder & "/", .FileName = Name, .FileExt = ".cl8"}
@@ -134,8 +122,8 @@ Public Class MainProgramTests
         AddSearch(Dir, "Proof Sets")
         Dim Main = StartMain()
         Try
-            Assert.Equal(5, OpenPrefs(Dir).DBInfo.DBNumRecords)
-            Dim User As Rec = ReadUser(Dir, 4)
+            Assert.Equal(5, UserPrefs(Dir).DBInfo.DBNumRecords)
+            Dim User As Rec = UserRecord(Dir, 4)
             Assert.Equal({"Main", Directory.GetCurrentDirectory() & "\MyData\"}, {User.DefUserName, User.DefgblDataDir})
             Assert.Empty(Messages)    'no history reminder on the first day
             Assert.True(Main.UEGNewUser.Visible And Main.RTBHowTo.Text.Contains("Getting started"))
@@ -160,7 +148,7 @@ Public Class MainProgramTests
             Main.Size = New Size(1000, 700)
             'the end of a resize by the user
             Main.GetType().GetMethod("OnResizeEnd", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {EventArgs.Empty})
-            Dim User As Rec = ReadUser(Dir, 4)
+            Dim User As Rec = UserRecord(Dir, 4)
             Assert.Equal({60L, 40L, 1000L, 700L}, {User.DefULX, User.DefULY, User.DefWidth, User.DefHeight})
         Finally
             CloseAll(Main)
@@ -195,13 +183,13 @@ Public Class MainProgramTests
         End Try
         User.MostRecentValueUpdateYear = 2031    'same year applied, a later quarter installed
         User.MostRecentValueUpdateQuarter = 2
-        OpenPrefs(Dir).DBFilePut(4, User)
+        UserPrefs(Dir).DBFilePut(4, User)
         Call New ValueFile().Write(Dir, 2031, 3)
         Messages.Clear()
         Answers.Enqueue(DialogResult.Cancel)
         Main = StartMain()
         Try
-            Assert.Equal(99, ReadUser(Dir, 4).HistoryTakenDay)
+            Assert.Equal(99, UserRecord(Dir, 4).HistoryTakenDay)
             Assert.Equal(2, Messages.Count)
             Assert.StartsWith("You have not applied", Messages(1))
             Assert.Empty(Main.MdiChildren)

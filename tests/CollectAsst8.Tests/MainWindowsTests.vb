@@ -12,16 +12,9 @@ Imports Grader2 = DisplayGrade.DisplayGradeII
 Public Class MainWindowsTests
 
 #Region "Helpers"
-    Private Function Prefs(ByVal Dir As String, Optional ByVal Ext As String = ".ms9") As Defaults
-        Dim P As New Defaults With {.MainDir = Dir, .FileName = "UserPrefs", .FileExt = Ext}
-        P.DB_DefaultDBInit()
-        P.DBFileGet(4)
-        Return P
-    End Function
-
     'Preferences as a first start writes them, user 4's fields set (name, value, ...)
     Private Sub WritePrefs(ByVal Dir As String, ByVal Ext As String, ByVal ParamArray Fields() As Object)
-        Dim P As Defaults = Prefs(Dir, Ext)
+        Dim P As Defaults = UserPrefs(Dir, Ext)
         P.InitPrefs()
         P.AddRec(P.DefaultDBRec)
         Dim R As ValueType = P.DefaultDBRec
@@ -92,7 +85,7 @@ Public Class MainWindowsTests
             Assert.Equal("Standard Database", DB.Contents)
             Has(DB, "UpperLeftX = 70")
             RaiseStub(DB, "SaveWindow", "15,25,640,480,True")
-            Dim R = Prefs(Dir).DefaultDBRec
+            Dim R = UserRecord(Dir)
             Assert.Equal({15L, 25L, 640L, 480L}, {R.DatabaseUL, R.DatabaseTop, R.DatabaseWidth, R.DatabaseHeight})
             DB.Close()
             'Add on an open coin collection opens the database window, at its saved place
@@ -127,7 +120,7 @@ Public Class MainWindowsTests
             Has(Child(Of CP)(Main, "Analysis Tools - Buy/Sell"), "SpotGold = 1900.5")
             Has(Child(Of CP)(Main, "Analysis Tools - Storage"), "StartNum = 77")
             Click(Main.ResetAutoReminderToolStripMenuItem)
-            Assert.Equal(0, Prefs(Dir).DefaultDBRec.HistoryTakenDay)
+            Assert.Equal(0, UserRecord(Dir).HistoryTakenDay)
         Finally
             CloseAll(Main)
         End Try
@@ -363,7 +356,7 @@ Public Class MainWindowsTests
             Assert.Equal("Value: $1,800", Main.StatusBar.Panels(2).Text)
             RaiseStub(Win, "UpdateSplitterLocation", "250,True,700,900")
             RaiseStub(Win, "UpdateInventoryCode", "120")
-            Dim R = Prefs(Dir).DefaultDBRec
+            Dim R = UserRecord(Dir)
             Assert.Equal({250L, 700L, 900L, 120L, 1L}, {R.WindowSplitter, R.WindowHeight, R.WindowWidth, R.DefUniqueItemMax, -R.ValueTableState})
             RaiseStub(Win, "IdentifyCollectible", "Casino Chip")
             Assert.Equal({"Add Casino Ch", "Sort Casino Ch"}, {Main.btnAddCoin.Text, Main.btnSort.Text})
@@ -435,7 +428,7 @@ Public Class MainWindowsTests
             Click(Main.RecalculateAllTotalsToolStripMenuItem)
             Dim Recalc = Child(Of CP)(Main, "Recalculate All Totals")
             RaiseStub(Recalc, "UpdateUniqueMax", "250")
-            Assert.Equal(250, Prefs(Dir).DefaultDBRec.DefUniqueItemMax)
+            Assert.Equal(250, UserRecord(Dir).DefUniqueItemMax)
             WriteColl(Dir, "Copper", "Coin")
             RaiseStub(Recalc, "ProcessingCompleted", "")
             Assert.Equal("Copper", Main.UBar.Groups("My Collections").Items(0).Text)
@@ -482,9 +475,8 @@ Public Class MainWindowsTests
         WritePrefs(Dir, ".ms8", "HistoryTakenDay", 99, "DefUserName", "Collector")
         Dim Main = StartMain()
         Try
-            Dim P = Prefs(Dir)
-            Assert.Equal(5, P.DBInfo.DBNumRecords)
-            Assert.Equal("Collector", P.DefaultDBRec.DefUserName)
+            Assert.Equal(5, UserPrefs(Dir).DBInfo.DBNumRecords)
+            Assert.Equal("Collector", UserRecord(Dir).DefUserName)
             Assert.Equal("User: Collector", Main.ViewMenuItem.DropDownItems(1).Text)
         Finally
             CloseAll(Main)

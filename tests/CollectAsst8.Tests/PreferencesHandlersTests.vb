@@ -1,12 +1,6 @@
 'P3, P7, P8, P9: the User Preferences windows whose buttons issue 10 gave their handlers.
 Public Class PreferencesHandlersTests
 
-    Private Function UserRecord(ByVal Dir As String) As DBSupportV8.Defaults.DefaultDBRecord
-        Dim Prefs As New DBSupportV8.Defaults With {.MainDir = Dir, .FileName = "UserPrefs", .FileExt = ".ms9"}
-        Prefs.DBFileGet(4)
-        Return Prefs.DefaultDBRec
-    End Function
-
     'Answers the next dialog with OK after Choose has set what the user picked
     Private Sub AnswerOK(ByVal Choose As Action)
         DialogAction = Sub(f)

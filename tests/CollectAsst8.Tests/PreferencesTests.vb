@@ -10,7 +10,7 @@ Public Class PreferencesTests
         Dim Dir As String = NewInstall()
         Dim Main = StartMain()
         Try
-            Dim R = UserRec(Dir)
+            Dim R = UserRecord(Dir)
             R.DefClearOnAdd = True
             R.DefGridCapability = "S"
             R.AutoBackup = "NoReminder"
@@ -29,7 +29,7 @@ Public Class PreferencesTests
             Box(W, "txtExpandName").Text = "Gold"
             Click(W, "UBSaveUserInterface")
 
-            Dim Saved = UserRec(Dir)
+            Dim Saved = UserRecord(Dir)
             Assert.False(Saved.DefClearOnAdd)
             Assert.True(Saved.DefV5NewItem)
             Assert.True(Saved.DefWindowMgmt)
@@ -45,7 +45,7 @@ Public Class PreferencesTests
         Dim Dir As String = NewInstall()
         Dim Main = StartMain()
         Try
-            Dim R = UserRec(Dir)
+            Dim R = UserRecord(Dir)
             R.DefFontMarginX = 0.5
             R.DefFontMarginY = 0.75
             PutUser(Dir, R)
@@ -55,8 +55,8 @@ Public Class PreferencesTests
             Box(W, "UTEMarginLeft").Text = "1.25"
             Box(W, "UTEMarginTop").Text = "0.8"
             Click(W, "UBSavePrintPref")
-            Assert.Equal(1.25, UserRec(Dir).DefFontMarginX)
-            Assert.Equal(0.8, UserRec(Dir).DefFontMarginY)
+            Assert.Equal(1.25, UserRecord(Dir).DefFontMarginX)
+            Assert.Equal(0.8, UserRecord(Dir).DefFontMarginY)
 
             'In the font dialog: style Bold, size 14, OK
             Dim FontName As String = Nothing
@@ -68,7 +68,7 @@ Public Class PreferencesTests
                                F.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
                            End Sub
             Click(W, "UBChangeFont")
-            Dim Font = UserRec(Dir)
+            Dim Font = UserRecord(Dir)
             Assert.Equal(FontName, Font.DefQRHName)
             Assert.Equal(14.0F, Font.DefQRHSize)
             Assert.True(Font.DefQRHBold)
@@ -83,7 +83,7 @@ Public Class PreferencesTests
         Dim Dir As String = NewInstall()
         Dim Main = StartMain()
         Try
-            Dim R = UserRec(Dir)
+            Dim R = UserRecord(Dir)
             R.DefSpotGold = 1800.5
             R.DefAltVal(1) = True
             R.DefRawMultiplier = 1.1
@@ -99,7 +99,7 @@ Public Class PreferencesTests
             Chk(W, "ULCheckFace").Checked = True
             Box(W, "UTECert").Text = "1.2"
             Click(W, "UBSavePrefValues")
-            Dim Saved = UserRec(Dir)
+            Dim Saved = UserRecord(Dir)
             Assert.Equal(1900.0, Saved.DefSpotGold)
             Assert.True(Saved.DefAltVal(2))
             Assert.Equal(1.2, Saved.DefCertMultiplier)
@@ -112,7 +112,7 @@ Public Class PreferencesTests
             Chk(W, "UCELowActive").Checked = False
             Click(W, "UltraButton1")
             Assert.False(Box(W, "UPAdvanced").Visible)
-            Saved = UserRec(Dir)
+            Saved = UserRecord(Dir)
             Assert.Equal(0.7, Saved.ValueMult100)
             Assert.Equal(5.0, Saved.ValueLow)
             Assert.False(Saved.ValueLowActive)
@@ -135,7 +135,7 @@ Public Class PreferencesTests
         File.WriteAllText(Dir & "CDNGS.cpy", "")
         Dim Main = StartMain()
         Try
-            Dim R = UserRec(Dir)
+            Dim R = UserRecord(Dir)
             R.DefUpdateValuesMode = 5
             R.DefAltVal(0) = False
             PutUser(Dir, R)
@@ -144,10 +144,10 @@ Public Class PreferencesTests
             Assert.False(Chk(W, "ULCheckLowerGrade").Checked)
             Opt(W, "UOSCDN").CheckedIndex = 1
             Click(W, "UBSavePrefValues")
-            Assert.Equal(3, UserRec(Dir).DefUpdateValuesMode)
+            Assert.Equal(3, UserRecord(Dir).DefUpdateValuesMode)
             Chk(W, "ULCheckLowerGrade").Checked = True
             Click(W, "UBSavePrefValues")
-            Assert.Equal(2, UserRec(Dir).DefUpdateValuesMode)
+            Assert.Equal(2, UserRecord(Dir).DefUpdateValuesMode)
             W = OpenItem(Main, "Values")
             Assert.Equal(1, Opt(W, "UOSCDN").CheckedIndex)
         Finally
@@ -204,7 +204,7 @@ Public Class PreferencesTests
             Assert.Contains("Mints.cb8", Items(Lists))
 
             Opt(W, "UOptQuickAdd").CheckedIndex = 2
-            Assert.Equal(2, UserRec(Dir).DefQuickAdd)
+            Assert.Equal(2, UserRecord(Dir).DefQuickAdd)
         Finally
             CloseAll(Main)
         End Try
@@ -245,23 +245,23 @@ Public Class PreferencesTests
 
             Box(W, "UTEUserName").Text = "Anna"
             Click(W, "UBUserAdd")
-            Assert.Equal("Anna", Trim(UserRec(Dir, 5).DefUserName))
+            Assert.Equal("Anna", Trim(UserRecord(Dir, 5).DefUserName))
             Assert.True(Directory.Exists(Dir & "Anna/My Collections/History"))
             Assert.Contains("User: Anna", Main.ViewMenuItem.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
             Assert.Equal({"Main", "Anna"}, Items(Users))
             Click(W, "UBUserAdd")
             Assert.Equal("User already exists, please enter a different name!", LastMessage())
-            Assert.Equal(6, Prefs(Dir).DBInfo.DBNumRecords)
+            Assert.Equal(6, UserPrefs(Dir).DBInfo.DBNumRecords)
 
             'Choose Anna, give her a password, then delete her
             Users.SelectedIndex = 1
             Chk(W, "UCEPassword").Checked = True
             Box(W, "UTEPassword").Text = "secret"
             Click(W, "UBUserModify")
-            Assert.True(UserRec(Dir, 5).DefPassAct)
-            Assert.Equal("secret", Trim(UserRec(Dir, 5).DefPassword))
+            Assert.True(UserRecord(Dir, 5).DefPassAct)
+            Assert.Equal("secret", Trim(UserRecord(Dir, 5).DefPassword))
             Click(W, "UBDeleteUser")
-            Assert.Equal(5, Prefs(Dir).DBInfo.DBNumRecords)
+            Assert.Equal(5, UserPrefs(Dir).DBInfo.DBNumRecords)
             Assert.Equal({"Main"}, Items(Users))
         Finally
             CloseAll(Main)
@@ -297,18 +297,18 @@ Public Class PreferencesTests
             Dim W = OpenRepair(Main)
             Assert.False(Box(W, "UBFixNow").Enabled)
             Opt(W, "UOptErrorLogging").CheckedIndex = 2
-            Assert.Equal(2, UserRec(Dir).DefDiagMode)
+            Assert.Equal(2, UserRecord(Dir).DefDiagMode)
             Opt(W, "UltraOptionSet1").CheckedIndex = 2
             Assert.True(Box(W, "UBFixNow").Enabled)
             Assert.StartsWith("If you are encountering intermittent error messages", Box(W, "ULAllCollections").Text)
 
             '2 disables Undo, Restore Undo enables it again
             Click(W, "UBFixNow")
-            Assert.True(UserRec(Dir).DisableUndo)
+            Assert.True(UserRecord(Dir).DisableUndo)
             W = OpenRepair(Main)
             Assert.Equal(2, Opt(W, "UOptErrorLogging").CheckedIndex)
             Click(W, "UBRestoreUndo")
-            Assert.False(UserRec(Dir).DisableUndo)
+            Assert.False(UserRecord(Dir).DisableUndo)
 
             '4 puts Standard and Database of the shipped CoinStd.rpt back into Coin.rpt
             Opt(W, "UltraOptionSet1").CheckedIndex = 4
@@ -322,16 +322,16 @@ Public Class PreferencesTests
             Assert.Equal({"My Format:mine", "Standard:", "Database:"}, Names)
 
             '0 rebuilds UserPrefs.ms9 with its template and first user
-            Dim R = UserRec(Dir)
+            Dim R = UserRecord(Dir)
             R.DefUserName = ""
             PutUser(Dir, R)
             W = OpenRepair(Main)
             Opt(W, "UltraOptionSet1").CheckedIndex = 0
             Click(W, "UBFixNow")
             Assert.Equal("It is recommended that you exit and restart the Collector's Assistant to complete the repair process", LastMessage())
-            Assert.Equal(5, Prefs(Dir).DBInfo.DBNumRecords)
-            Assert.Equal("Main", UserRec(Dir, 3).DefUserName)
-            Assert.Equal("Main", UserRec(Dir, 4).DefUserName)
+            Assert.Equal(5, UserPrefs(Dir).DBInfo.DBNumRecords)
+            Assert.Equal("Main", UserRecord(Dir, 3).DefUserName)
+            Assert.Equal("Main", UserRecord(Dir, 4).DefUserName)
             Assert.Null(Child(Of UserPreferences.V8Pref)(Main))
         Finally
             CloseAll(Main)
@@ -417,21 +417,9 @@ Public Class PreferencesTests
         Pump()
     End Sub
 
-    Private Shared Function Prefs(ByVal Dir As String) As Defaults
-        Dim P As New Defaults With {.MainDir = Dir, .FileName = "UserPrefs", .FileExt = ".ms9"}
-        P.DB_DefaultDBInit()
-        Return P
-    End Function
-
-    Private Shared Function UserRec(ByVal Dir As String, Optional ByVal Num As Integer = 4) As Defaults.DefaultDBRecord
-        Dim P = Prefs(Dir)
-        P.DBFileGet(Num)
-        Return P.DefaultDBRec
-    End Function
-
     'Stores the record of user Main (record 4), read before its window is opened
     Private Shared Sub PutUser(ByVal Dir As String, ByVal R As Defaults.DefaultDBRecord)
-        Prefs(Dir).DBFilePut(4, R)
+        UserPrefs(Dir).DBFilePut(4, R)
     End Sub
 
     'A choice list of one record holding the given choices

@@ -43,6 +43,20 @@ Public Module TestSupport
         Application.DoEvents()
     End Sub
 
+    'The install's preferences file (UserPrefs.ms9, or the earlier version's with Ext ".ms8"), opened
+    Public Function UserPrefs(ByVal Dir As String, Optional ByVal Ext As String = ".ms9") As DBSupportV8.Defaults
+        Dim Prefs As New DBSupportV8.Defaults With {.MainDir = Dir, .FileName = "UserPrefs", .FileExt = Ext}
+        Prefs.DB_DefaultDBInit()
+        Return Prefs
+    End Function
+
+    'Record Num of the install's UserPrefs.ms9: the first user by default
+    Public Function UserRecord(ByVal Dir As String, Optional ByVal Num As Integer = 4) As DBSupportV8.Defaults.DefaultDBRecord
+        Dim Prefs As DBSupportV8.Defaults = UserPrefs(Dir)
+        Prefs.DBFileGet(Num)
+        Return Prefs.DefaultDBRec
+    End Function
+
     Public Sub Pump(Optional ByVal Times As Integer = 5)
         For i As Integer = 1 To Times
             Application.DoEvents()
