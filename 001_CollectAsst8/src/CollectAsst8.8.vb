@@ -531,6 +531,7 @@ Partial Public Class CollectAsst8
     Public Sub UserSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ViewMenuItem.DropDownItemClicked
 
         Dim usersList As New ArrayList()
+        If Mid(e.ClickedItem.Text, 1, 6) <> "User: " Then Exit Sub
         ' Gives the record a four-element array (indices 0 to 3) to match the DefAltVal(0) to
         ' DefAltVal(3) reads in CollectionProcCommon. A record loaded below replaces the whole
         ' record.
@@ -592,14 +593,16 @@ DBConverted:
                 Me.Width = CInt(CurrentDBPrefRec.DefWidth)
                 Me.Height = CInt(CurrentDBPrefRec.DefHeight)
                 ' Negative saved coordinates are clamped to 0 so the window cannot open past the
-                ' left or top edge. Width and height are applied unchecked.
+                ' left or top edge. Width and height are applied unchecked. Setting Left writes the
+                ' record (Move), so the stored top is read first.
+                Dim SavedULY As Long = CurrentDBPrefRec.DefULY
                 If CurrentDBPrefRec.DefULX >= 0 Then
                     Me.Left = CInt(CurrentDBPrefRec.DefULX)
                 Else
                     Me.Left = 0
                 End If
-                If CurrentDBPrefRec.DefULY >= 0 Then
-                    Me.Top = CInt(CurrentDBPrefRec.DefULY)
+                If SavedULY >= 0 Then
+                    Me.Top = CInt(SavedULY)
                 Else
                     Me.Top = 0
                 End If

@@ -26,7 +26,8 @@ Public Class DisplayWin
         End Set
     End Property
 
-    'Set when the program finds this window open again; a window that hid itself is shown again
+    'Set when the program finds this window open again; a window that hid itself is shown again,
+    'and the window is brought forward and activated
     Public Property ReOpen() As Boolean
         Get
             ReOpen = MyReOpen
@@ -34,6 +35,8 @@ Public Class DisplayWin
         Set(ByVal Value As Boolean)
             MyReOpen = Value
             If Value And Not Visible Then Show()
+            If Value Then BringToFront()
+            If Value Then Activate()
         End Set
     End Property
 

@@ -267,9 +267,10 @@ Public Class MainProgramTests
         Dim Main = StartWithCollections(Dir)
         Try
             ClickBar(Main, "A")
-            ClickBar(Main, "A")
             ClickBar(Main, "B")
-            Assert.Equal({"A", "B"}, Windows(Of Collect)(Main).Select(Function(w) w.Contents))
+            ClickBar(Main, "A")
+            Assert.Equal({"A", "B"}, Windows(Of Collect)(Main).Select(Function(w) w.Contents).OrderBy(Function(c) c))
+            Assert.Same(Child(Of Collect)(Main, "A"), Main.ActiveMdiChild)
             Assert.Equal({"DisplayMode = One Collection", "GroupFolder = My Collections", "UserName = Main"},
                          Shown(Child(Of Collect)(Main, "A"), "DisplayMode", "GroupFolder", "UserName"))
             ClickBar(Main, "C")
@@ -372,6 +373,8 @@ Public Class MainProgramTests
         Dim Second As Rec = NewUser(Dir, "Second", "Data2\")
         Second.DefWidth = 900
         Second.DefHeight = 600
+        Second.DefULX = 50
+        Second.DefULY = 40
         Dim Locked As Rec = NewUser(Dir, "Locked", "Data3\")
         Locked.DefPassAct = True
         WriteUsers(Dir, NewUser(Dir, "Main", "MyData\"), Second, Locked)
@@ -379,9 +382,13 @@ Public Class MainProgramTests
         Dim Main = StartMain()
         Try
             Assert.Equal({"Database", "User: Main", "User: Second", "User: Locked"}, Texts(Main.ViewMenuItem.DropDownItems))
+            Click(Main.ViewMenuItem.DropDownItems(0))    'View > Database leaves the user as it was
+            Main.Left += 1
+            Assert.Equal({"4", "False", "Main"}, {CStr(Main.MyCurrentUserIndex), CStr(Main.UGBPassword.Visible), UserRecord(Dir).DefUserName})
             Click(Main.ViewMenuItem.DropDownItems(2))
             Assert.Equal({Dir & "Data2\", "5"}, {Main.MyGblDataDirectory, CStr(Main.MyCurrentUserIndex)})
-            Assert.Equal(New Size(900, 600), Main.Size)
+            Assert.Equal(New Rectangle(50, 40, 900, 600), Main.Bounds)
+            Assert.Equal(40, UserRecord(Dir, 5).DefULY)
             Assert.Equal({"Other"}, Listed(Main))
             Assert.False(Main.UGBPassword.Visible)
             Click(Main.ViewMenuItem.DropDownItems(3))
