@@ -465,9 +465,8 @@ Public Class MainProgramTests
             Dim Asked As String = ""
             DialogAction = Sub(Dialog As Form)
                                Asked = Dialog.Text
-                               InstallPrinter("Office Laser")
                                With Main.PrintDialog1.PrinterSettings    'what the user picks in the dialog
-                                   .PrinterName = "Office Laser"
+                                   .PrinterName = "PDF"
                                    .FromPage = 2
                                    .ToPage = 5
                                    .DefaultPageSettings.Landscape = True
@@ -489,19 +488,10 @@ Public Class MainProgramTests
             Click(Main.UBGuideNewCollection)
             Dim A = Child(Of Collect)(Main, "A")
             Assert.Equal({"PrintCurrentCollection(""Current Collection"")"}, StubLines(A, "CallsList"))
-            Assert.Equal({"PrinterName = Office Laser", "PrintPageStart = 2", "PrintPageStop = 5", "PrintOrientation = True"},
+            Assert.Equal({"PrinterName = PDF", "PrintPageStart = 2", "PrintPageStop = 5", "PrintOrientation = True"},
                          Shown(A, "PrinterName", "PrintPageStart", "PrintPageStop", "PrintOrientation"))
         Finally
             CloseAll(Main)
         End Try
-    End Sub
-
-    'No printer is installed here: one is made known to Mono's printing service, as CUPS would list it
-    Private Sub InstallPrinter(Name As String)
-        Dim Drawing As Assembly = GetType(Printing.PrinterSettings).Assembly
-        Dim Service As Type = Drawing.GetType("System.Drawing.Printing.PrintingServicesUnix")
-        Dim Printers = CType(Service.GetField("installed_printers", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), Hashtable)
-        Printers(Name) = Activator.CreateInstance(Drawing.GetType("System.Drawing.Printing.SysPrn+Printer"),
-            BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, New Object() {"", "", "Ready", ""}, Nothing)
     End Sub
 End Class
