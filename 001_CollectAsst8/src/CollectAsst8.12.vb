@@ -502,6 +502,7 @@ Partial Public Class CollectAsst8
                 ' keeps the ones it already has.
                 AddHandler fWin1.ValidateCollections, AddressOf ValidateAllCollections
                 AddHandler fWin1.UpdateGlobalPreferences, AddressOf UpdateCurrentPreferences
+                AddHandler fWin1.UpdateUI, AddressOf UpdateCurrentPreferences
                 AddHandler fWin1.UpdateUbarColor, AddressOf ChangeSelectorColor
                 AddHandler fWin1.AddStandardFormat, AddressOf ResetStandardFormats
                 AddHandler fWin1.DisplayWeb, AddressOf ShowWebPage

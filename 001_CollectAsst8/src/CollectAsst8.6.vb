@@ -336,6 +336,7 @@ Partial Public Class CollectAsst8
                             .GblDataDirectory = MyGblDataDirectory
                             .MainDir = MyGblMainDirectory
                             AddHandler .UpdateGlobalPreferences, AddressOf UpdateCurrentPreferences
+                            AddHandler .UpdateUI, AddressOf UpdateCurrentPreferences
                             AddHandler .UpdateUbarColor, AddressOf ChangeSelectorColor
                             AddHandler .DisplayWeb, AddressOf ShowWebPage
                             AddHandler .ReNumber, AddressOf AutoNumber

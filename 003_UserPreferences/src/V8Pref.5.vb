@@ -418,13 +418,14 @@ Partial Public Class V8Pref
     End Sub
 
     ''' <summary>
-    ''' Only the two margins are taken from the form, but the whole record is written. No update
-    ''' event is raised.
+    ''' Only the two margins are taken from the form, but the whole record is written; the main
+    ''' form then reads it again.
     ''' </summary>
     Private Sub UBSavePrintPref_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBSavePrintPref.Click
         DBPrefRec.DefFontMarginX = Val(VB.Format(UTEMarginLeft.Text, "General Number"))
         DBPrefRec.DefFontMarginY = Val(VB.Format(UTEMarginTop.Text, "General Number"))
         DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+        RaiseEvent UpdateGlobalPreferences()
     End Sub
 
     Private Sub UBSaveUserInterface_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBSaveUserInterface.Click
@@ -502,6 +503,7 @@ Partial Public Class V8Pref
     Private Sub UBSaveColors_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBSaveColors.Click
         DBPrefRec.ColorTabsFont = Me.UNETextSize.Value
         DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+        RaiseEvent UpdateGlobalPreferences()
     End Sub
 
     ''' <summary>
@@ -528,13 +530,15 @@ Partial Public Class V8Pref
         PickColor(DBPrefRec.ColorPreferencesBlend)
     End Sub
 
-    'Opens ColorDialog1 on the stored colour; on OK the chosen one is stored and the user's record saved
+    'Opens ColorDialog1 on the stored colour; on OK the chosen one is stored, the user's record saved
+    'and the main form reads it again
     Private Function PickColor(ByRef StoredColor As Integer) As Boolean
         Try
             ColorDialog1.Color = Color.FromArgb(StoredColor)
             If ColorDialog1.ShowDialog() = DialogResult.OK Then
                 StoredColor = ColorDialog1.Color.ToArgb()
                 DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+                RaiseEvent UpdateGlobalPreferences()
                 PickColor = True
             End If
         Catch ex As Exception

@@ -34,6 +34,7 @@ Partial Public Class V8Pref
             DBPrefRec.DefQRHBold = FontDialog1.Font.Bold
             DBPrefRec.DefQRHItalic = FontDialog1.Font.Italic
             DBPrefs.DBFilePut(MyCurrentUserIndex, DBPrefRec)
+            RaiseEvent UpdateGlobalPreferences()
         Catch ex As Exception
 
         End Try

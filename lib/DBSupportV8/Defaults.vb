@@ -120,8 +120,9 @@ Public Class Defaults
 
     'Puts the preferences of a fresh install into DefaultDBRec (the file is left as it is; the caller
     'adds the template and the first user from it): user "Main" with its data in MainDir\MyData, the
-    'main window at the designer's size and the side bar in the designer's colour. The status bar,
-    'tab and preference-window colours stay 0, which the main window's Load replaces with its own.
+    'main window at the designer's size, the side bar in the designer's colour and text size 10 on
+    'the tabs. The status bar, tab and preference-window colours stay 0, which the main window's Load
+    'replaces with its own.
     Public Sub InitPrefs()
         Dim Rec As DefaultDBRecord = NewRecord(Of DefaultDBRecord)()
         Rec.DefUserName = "Main"
@@ -129,6 +130,7 @@ Public Class Defaults
         Rec.DefWidth = 1140
         Rec.DefHeight = 726
         Rec.ColorUBar = Color.Black.ToArgb()
+        Rec.ColorTabsFont = 10
         MyDefaultDBRec = Rec
     End Sub
 

@@ -16,6 +16,7 @@ Public Class PreferencesHandlersTests
         Try
             ClickBar(Main, "Colors")
             Dim Pref = Child(Of UserPreferences.V8Pref)(Main, "Colors")
+            Assert.Equal(10, Pref.UNETextSize.Value)    'a fresh install's text size
             Dim Before As Integer = UserRecord(Dir).ColorUBar
             Pref.UBColorUBar.PerformClick() 'cancelled: nothing changes
             Assert.Equal(Before, UserRecord(Dir).ColorUBar)
@@ -29,6 +30,7 @@ Public Class PreferencesHandlersTests
             Next
             Pref.UNETextSize.Value = 12
             Pref.UBSaveColors.PerformClick()
+            Main.Left += 1    'the main window writes its record on every move
 
             Dim Rec = UserRecord(Dir)
             Assert.Equal({Color.Red.ToArgb(), Color.Green.ToArgb(), Color.Blue.ToArgb(), Color.Olive.ToArgb(), Color.Navy.ToArgb(), 12},

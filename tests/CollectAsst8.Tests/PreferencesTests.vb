@@ -28,6 +28,7 @@ Public Class PreferencesTests
             Opt(W, "UOptGridCapability").CheckedIndex = 0
             Box(W, "txtExpandName").Text = "Gold"
             Click(W, "UBSaveUserInterface")
+            Main.Left += 1    'the main window writes its record on every move
 
             Dim Saved = UserRecord(Dir)
             Assert.False(Saved.DefClearOnAdd)
@@ -55,6 +56,7 @@ Public Class PreferencesTests
             Box(W, "UTEMarginLeft").Text = "1.25"
             Box(W, "UTEMarginTop").Text = "0.8"
             Click(W, "UBSavePrintPref")
+            Main.Left += 1
             Assert.Equal(1.25, UserRecord(Dir).DefFontMarginX)
             Assert.Equal(0.8, UserRecord(Dir).DefFontMarginY)
 
@@ -68,6 +70,7 @@ Public Class PreferencesTests
                                F.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
                            End Sub
             Click(W, "UBChangeFont")
+            Main.Left += 1
             Dim Font = UserRecord(Dir)
             Assert.Equal(FontName, Font.DefQRHName)
             Assert.Equal(14.0F, Font.DefQRHSize)
