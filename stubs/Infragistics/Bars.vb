@@ -4,8 +4,10 @@
 ' The explorer bar is a scrolling panel: each group shows a header button that expands and collapses
 ' it, and below it either its container control or one link button per item. Clicking an item makes
 ' it the ActiveItem and raises ItemClick; clicking a header raises GroupClick. F2 or a double-click
-' renames the item or header in place (Enter or leaving the box ends, Escape keeps the old text),
-' Delete removes it, a right click offers the context menu; each raises the Infragistics events.
+' (a second left press within the double-click time, which raises no second ItemClick) renames the
+' item or header in place (Enter or leaving the box ends, Escape keeps the old text), Delete removes
+' it, a right click offers the context menu; each raises the Infragistics events. Up, Down, Tab and
+' Shift+Tab move the keyboard focus through the headers and items, top to bottom.
 ' The status bar is a bar docked at the bottom with one box per panel; clicking it raises Click.
 
 Imports System.ComponentModel
@@ -465,6 +467,12 @@ Namespace Infragistics.Win.UltraWinExplorerBar
             End If
         End Sub
 
+        Private Function FocusNext(ByVal view As BarButton, ByVal stepBy As Integer) As Boolean
+            Dim views As List(Of BarButton) = Controls.OfType(Of BarButton).Where(Function(b) b.Visible).OrderBy(Function(b) b.Top).ToList()
+            Dim index As Integer = views.IndexOf(view) + stepBy
+            Return index >= 0 AndAlso index < views.Count AndAlso views(index).Focus()
+        End Function
+
         Private Shared Function Allowed(ByVal own As DefaultableBoolean, ByVal bar As DefaultableBoolean) As Boolean
             If own <> DefaultableBoolean.Default Then Return own = DefaultableBoolean.True
             Return bar = DefaultableBoolean.True
@@ -559,6 +567,8 @@ Namespace Infragistics.Win.UltraWinExplorerBar
             Private ReadOnly MyBar As UltraExplorerBar
             Friend ReadOnly Group As UltraExplorerBarGroup
             Friend ReadOnly Item As UltraExplorerBarItem
+            Private MyLastClick As Date
+            Private MySecondPress As Boolean
 
             Friend Sub New(ByVal bar As UltraExplorerBar, ByVal group As UltraExplorerBarGroup, ByVal item As UltraExplorerBarItem)
                 MyBar = bar
@@ -577,18 +587,36 @@ Namespace Infragistics.Win.UltraWinExplorerBar
 
             Protected Overrides Sub OnClick(ByVal e As EventArgs)
                 MyBase.OnClick(e)
-                MyBar.ViewClicked(Me)
+                If Item Is Nothing OrElse Not MySecondPress Then MyBar.ViewClicked(Me)
             End Sub
 
+            ' Mono counts no double-click once the window opened by the first click has the focus,
+            ' so the button times a second left press itself, from the end of the first click. Nor
+            ' does it focus a pressed button while no control of its window has the focus (after an
+            ' edit box or a child window closed): the button takes it, for the keys that follow.
             Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
                 MyBase.OnMouseDown(e)
-                If e.Button = MouseButtons.Left AndAlso e.Clicks > 1 Then MyBar.BeginEdit(Me)
+                Focus()
+                If e.Button <> MouseButtons.Left Then Return
+                MySecondPress = e.Clicks > 1 OrElse (Date.Now - MyLastClick).TotalMilliseconds <= SystemInformation.DoubleClickTime
+                If MySecondPress Then MyBar.BeginEdit(Me)
             End Sub
 
             Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
                 MyBase.OnMouseUp(e)
                 If e.Button = MouseButtons.Right Then MyBar.ShowMenu(Me, e.Location)
+                If e.Button = MouseButtons.Left Then MyLastClick = If(MySecondPress, Date.MinValue, Date.Now)
+                MySecondPress = False
             End Sub
+
+            ' Up and Down, Tab and Shift+Tab move through the headers and items as in a list.
+            Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+                Dim stepBy As Integer = 0
+                If keyData = Keys.Down OrElse keyData = Keys.Tab Then stepBy = 1
+                If keyData = Keys.Up OrElse keyData = (Keys.Shift Or Keys.Tab) Then stepBy = -1
+                If stepBy <> 0 AndAlso MyBar.FocusNext(Me, stepBy) Then Return True
+                Return MyBase.ProcessDialogKey(keyData)
+            End Function
 
             Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
                 MyBase.OnKeyDown(e)

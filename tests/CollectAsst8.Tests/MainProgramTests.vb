@@ -106,9 +106,12 @@ Public Class MainProgramTests
         Return Enumerable.Range(0, Items.Count).Select(Function(i) Items(i).Text)
     End Function
 
-    'F2 on a sidebar button, the new name typed into the edit box, Enter
+    'A double-click on a sidebar button (two left presses, as its window gets them), the new name typed into the edit box, Enter
     Private Sub Rename(Main As MainWin, Name As String, NewName As String)
-        PressKey(BarButton(Main, Name), Keys.F2)
+        Dim Target = BarButton(Main, Name)
+        For Each Msg In {&H201, &H202, &H201, &H202}    'WM_LBUTTONDOWN, WM_LBUTTONUP at (5, 5)
+            Target.WindowTarget.OnMessage(Message.Create(Target.Handle, Msg, New IntPtr(1), New IntPtr(&H50005)))
+        Next
         Dim Box = Main.UBar.Controls.OfType(Of TextBox)().Single()
         Box.Text = NewName
         PressKey(Box, Keys.Enter)
@@ -348,12 +351,16 @@ Public Class MainProgramTests
         AddCollection(Dir & "MyData/Coins", "D")
         Dim Main = StartWithCollections(Dir)
         Try
-            ClickBar(Main, "C")
-            Rename(Main, "C", "Cents")
+            Rename(Main, "C", "Cents")    'the first click opens its window, renaming closes it
             Assert.Empty(Main.MdiChildren)
             Assert.True(File.Exists(Dir & "MyData/Coins/Cents.cl8") And Not File.Exists(Dir & "MyData/Coins/C.cl8"))
-            PressKey(BarButton(Main, "Cents"), Keys.Delete)
-            Assert.False(File.Exists(Dir & "MyData/Coins/Cents.cl8"))
+            Dim First = Main.UBar.Groups("Coins").Items(0).Text
+            BarButton(Main, "Coins").Focus()
+            For Each Key In {Keys.Down, Keys.Tab, Keys.Up, Keys.Delete}    'to the first item, the second, the first
+                PressKey(Main.UBar.Controls.OfType(Of Button)().Single(Function(b) b.Focused), Key)
+            Next
+            Assert.False(File.Exists(Dir & "MyData/Coins/" & First & ".cl8"))
+            Assert.Single(Directory.GetFiles(Dir & "MyData/Coins"))
             PressKey(BarButton(Main, "Coins"), Keys.Delete)
             Assert.Equal("Cannot remove this group as it is not empty!", LastMessage())
             Assert.True(Directory.Exists(Dir & "MyData/Coins"))

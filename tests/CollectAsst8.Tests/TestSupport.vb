@@ -74,9 +74,10 @@ Public Module TestSupport
         Return Main.UBar.Controls.OfType(Of Button)().First(Function(b) b.Text = Text)
     End Function
 
-    'Sends a key to a control through its own key handling (F2 to rename, Delete, Enter, Escape)
+    'Sends a key down to a control as the message loop does: its dialog keys (Tab, arrows) first, then its window
     Public Sub PressKey(ByVal Target As Control, ByVal Key As Keys)
-        Target.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {New KeyEventArgs(Key)})
+        Dim Msg As Message = Message.Create(Target.Handle, &H100, New IntPtr(Key), IntPtr.Zero)    'WM_KEYDOWN
+        If Not Target.PreProcessMessage(Msg) Then Target.WindowTarget.OnMessage(Msg)
         Pump()
     End Sub
 
