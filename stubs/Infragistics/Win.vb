@@ -207,6 +207,12 @@ Namespace Infragistics.Win.Misc
         Inherits Button
         Private ReadOnly MyLook As New AppearanceLink(Me)
 
+        ' Mono insets a caption 4 px and draws none when its line does not fit: the designer's
+        ' 21 px buttons give it 2 px more above and below.
+        Public Sub New()
+            Padding = New Padding(0, -2, 0, -2)
+        End Sub
+
         Public Property Appearance As Appearance
             Get
                 Return MyLook.Appearance
