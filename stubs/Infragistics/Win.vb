@@ -492,7 +492,7 @@ Namespace Infragistics.Win.UltraWinEditors
             Dim top As Integer = ItemOrigin.Y
             For index As Integer = 0 To Items.Count - 1
                 Dim button As New RadioButton
-                button.Text = Items.Item(index).DisplayText
+                button.Text = If(String.IsNullOrEmpty(Items.Item(index).DisplayText), Convert.ToString(Items.Item(index).DataValue), Items.Item(index).DisplayText)
                 button.Tag = index
                 button.AutoSize = True
                 button.Location = New Point(ItemOrigin.X, top)
