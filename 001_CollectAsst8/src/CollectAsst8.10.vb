@@ -439,15 +439,18 @@ Partial Public Class CollectAsst8
                 End Select
             Next j
         Catch ex As Exception
-
+            ProgBar1.Visible = False
+            Me.Cursor = Cursors.Default
+            errSM.ErrorCaller = "CollectAsst:Converting Older Versions" & ex.Message
+            errSM.DisplayMsg(1, 0)
         End Try
     End Sub
     Private Sub GradingAssisantIIToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GradingAssisantIIToolStripMenuItem.Click
         Dim currentcoll As New Microsoft.VisualBasic.FileIO.FileSystem
         Try
             UEGNewUser.Visible = False
-            ' The flag is set even when the folder is missing. In that case nothing is opened.
-            GraderIIOpen = True
+            ' The flag is set only when the folder is there. Otherwise nothing is opened.
+            GraderIIOpen = False
             If Directory.Exists(MyGblMainDirectory & "Grading Assistant II") Then
                 GraderIIOpen = True
                 UpdateGraderVarietyII()

@@ -212,9 +212,9 @@ Partial Public Class CollectAsst8
         If (MyGCoinID > 0 And MyGCoinID < 91) Then
             GetGradeAbbr = GCoins(MyGCoinID)
         End If
-        ' Only slots 91 to 132 are searched by name. Both sides are trimmed, and the first equal
+        ' Only slots 91 to 131 are searched by name. Both sides are trimmed, and the first equal
         ' name wins.
-        For i = 91 To 132
+        For i = 91 To 131
             If Trim(GCoinNames(i)) = Trim(inG) Then
                 GetGradeAbbr = GCoins(i)
                 Exit For
@@ -555,7 +555,8 @@ Partial Public Class CollectAsst8
                 End Select
             End If
         Catch ex As Exception
-
+            errSM.ErrorCaller = "CollectAsst:Displaying " & Caller & " " & ex.Message
+            errSM.DisplayMsg(1, 0)
         End Try
     End Sub
     Private Sub CrackoutCalculatorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CrackoutCalculatorToolStripMenuItem.Click
@@ -580,16 +581,19 @@ Partial Public Class CollectAsst8
         Try
             UEGNewUser.Visible = False
             ' MdiChildren returns an array, so closing children inside this loop does not disturb
-            ' the iteration. The recent collection name is cleared only when at least one child
-            ' was open, and while it is empty AddTop100 does nothing.
+            ' the iteration. The recent collection name is cleared, and while it is empty
+            ' AddTop100 does nothing.
             For Each ChildForm As DisplayWin.DisplayWin In Me.MdiChildren
                 MyRecentCollectionName = ""
                 ChildForm.Close()
             Next
+            MyRecentCollectionName = ""
             ' The collection type is set before CollectionProcCommon runs.
             MyRecentCollectionType = "Coin"
             CollectionProcCommon("Calculate Bullion Content")
         Catch ex As Exception
+            errSM.ErrorCaller = "CollectAsst:Calculate Bullion Content" & ex.Message
+            errSM.DisplayMsg(1, 0)
         End Try
     End Sub
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click

@@ -332,9 +332,8 @@ Partial Public Class CollectAsst8
                 For iCount = 0 To collectibleFiles.Count - 1
                     collectibleName = My.Computer.FileSystem.GetName(collectibleFiles.Item(iCount))
                     ' This takes the last three characters and compares them case-sensitively, so
-                    ' "CL8" is skipped. A name shorter than three characters makes Mid throw,
-                    ' which ends the whole pass through the inner Catch.
-                    fileExt = Microsoft.VisualBasic.Mid(collectibleName, Len(collectibleName) - 2, 3)
+                    ' "CL8" is skipped, and so is a shorter name.
+                    fileExt = Microsoft.VisualBasic.Right(collectibleName, 3)
                     If fileExt <> "cl8" Then
                         Continue For
                     End If
@@ -438,7 +437,8 @@ Partial Public Class CollectAsst8
             collectHeader.CollectType = collectibleType
             collect.DBFilePutHdr(collectHeader)
         Catch exp As Exception
-
+            errSM.ErrorCaller = "CollectAsst:Fixing Collection Header" & exp.Message
+            errSM.DisplayMsg(1, 0)
         End Try
     End Sub
 
@@ -531,7 +531,7 @@ Partial Public Class CollectAsst8
         '' Open a file for reading
         Try
             UEGImport.Visible = True
-            Dim importReader As Microsoft.VisualBasic.FileIO.TextFieldParser = My.Computer.FileSystem.OpenTextFieldParser(MyGblMainDirectory & "\transfer\transactOutSend.csv")
+            Using importReader As Microsoft.VisualBasic.FileIO.TextFieldParser = My.Computer.FileSystem.OpenTextFieldParser(MyGblMainDirectory & "\transfer\CAAllCollectionsFromMobile.txt")
             importReader.TextFieldType = FileIO.FieldType.Delimited
             importReader.SetDelimiters(",")
             Dim currentRow As String()
@@ -562,6 +562,7 @@ Partial Public Class CollectAsst8
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                 End Try
             End While
+            End Using
         Catch ex As Exception
             MsgBox("Import requires a tab delimited text file named import.txt located in the folder c:\CollectorAssistant\")
         End Try

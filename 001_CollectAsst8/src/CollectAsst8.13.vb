@@ -79,6 +79,8 @@ Partial Public Class CollectAsst8
                 Else
                 End If
             Catch innerEx As Exception
+                errSM.ErrorCaller = "CollectAsst:Renaming Collection" & innerEx.Message
+                errSM.DisplayMsg(1, 0)
             End Try
         Catch ex
             errSM.ErrorCaller = "CollectAsst:Renaming Collection" & ex.Message
@@ -134,10 +136,9 @@ Partial Public Class CollectAsst8
 
 
                 NumberSoldText = Trim$(UDSImport.Rows(Row).GetCellValue(34))
-                ' IsNumeric accepts more than Val reads. Val stops at the first character it
-                ' cannot parse, so "1,234" passes the check but gives 1.
+                ' IsNumeric and CInt read the text the same way, so "1,234" gives 1234.
                 If IsNumeric(NumberSoldText) Then
-                    NumberSold = Val(NumberSoldText)
+                    NumberSold = CInt(NumberSoldText)
                 Else
                     NumberSold = 0
                 End If
@@ -151,7 +152,7 @@ Partial Public Class CollectAsst8
                 End If
                 SoldPriceText = Trim$(UDSImport.Rows(Row).GetCellValue(36))
                 If IsNumeric(SoldPriceText) Then
-                    SoldPrice = Val(SoldPriceText)
+                    SoldPrice = CDec(SoldPriceText)
                 Else
                     SoldPrice = 0
                 End If
@@ -169,7 +170,7 @@ Partial Public Class CollectAsst8
                 Available_For_Sale = Trim$(UDSImport.Rows(Row).GetCellValue(20))
                 North = Trim$(UDSImport.Rows(Row).GetCellValue(29))
                 If IsNumeric(Interim_Price) Then
-                    PurchasePrice = Val(Interim_Price)
+                    PurchasePrice = CDec(Interim_Price)
                 Else
                     PurchasePrice = 0
                 End If
@@ -183,7 +184,7 @@ Partial Public Class CollectAsst8
                 If IsDate(RowValue) Then
                     DateSold = CDate(RowValue)
                 Else
-                    DateSold = CDate("12/31/1899")
+                    DateSold = #12/31/1899#
                 End If
 
                 NumberinGroupText = Trim$(UDSImport.Rows(Row).GetCellValue(24))
@@ -272,6 +273,7 @@ Partial Public Class CollectAsst8
                 End With
             Next
             ' All child windows are closed and the recent name cleared before the export runs.
+            MyRecentCollectionName = ""
             MyRecentCollectionType = "Coin"
             Call CollectionProcCommon("Export To MAC")
         Catch ex As Exception

@@ -272,6 +272,7 @@ Partial Public Class CollectAsst8
 
             End If
         Catch ex As Exception
+            Me.Cursor = System.Windows.Forms.Cursors.Default
             errSM.ErrorCaller = "CollectAsst: Display Selected Collection"
             errSM.DisplaySilentMsg(1, 0)
         End Try
@@ -401,10 +402,8 @@ Partial Public Class CollectAsst8
                 For i = 0 To CollectionArray.Count - 1
                     File = My.Computer.FileSystem.GetName(CollectionArray(i))
                     ' Takes the last three characters of the file name and compares them
-                    ' case-sensitively, so a ".CL8" file is skipped. A name shorter than three
-                    ' characters makes Mid throw, which ends the whole loop in the catch below
-                    ' without updating the status bar.
-                    tabtype = Mid(File, Len(File) - 2, 3)
+                    ' case-sensitively, so a ".CL8" file is skipped, and so is a shorter name.
+                    tabtype = Microsoft.VisualBasic.Right(File, 3)
                     If tabtype = "cl8" Then
                         File = Mid(File, 1, Len(File) - 4)
                         MyCollectDB0.MainDir = MyGblDataDirectory & MyCurrentGroupFolder & "\"
@@ -418,9 +417,8 @@ Partial Public Class CollectAsst8
 
                         MyCollectDB0.DBFileGetHdr()
                         rec = MyCollectDB0.CollectHeaderDBRec
-                        ' Set only when the very first file in the folder is a collection file.
-                        ' Otherwise myFirstCollectible stays empty.
-                        If i = 0 Then
+                        ' Set from the first collection file in the folder.
+                        If j = 0 Then
                             myFirstCollectible = Trim(rec.CollectType)
                         End If
 

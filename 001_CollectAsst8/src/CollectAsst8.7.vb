@@ -469,6 +469,7 @@ Partial Public Class CollectAsst8
                 ' change the list being walked.
                 TmpForm1.Close()
             Next
+            MyRecentCollectionName = ""
             MyRecentCollectionType = "Coin"
             CollectionProcCommon("Apply Value Update")
         Catch ex As Exception
@@ -483,6 +484,7 @@ Partial Public Class CollectAsst8
                 MyRecentCollectionName = ""
                 TmpForm1.Close()
             Next
+            MyRecentCollectionName = ""
             MyRecentCollectionType = "Currency"
             CollectionProcCommon("Apply Value Update")
         Catch ex As Exception

@@ -228,11 +228,11 @@ Partial Public Class CollectAsst8
         Try
             curTemp = e.Group.Text
             Select Case curTemp
-                ' The message does not cancel editing. The built-in names are protected when
-                ' editing ends, where the stored name is restored.
+                ' The message cancels editing, so a built-in group keeps its name and folder.
                 Case "My Collections", "My Home Inventory", "User Preferences"
                     MsgBox("You cannot change the group name of the My Collections, My Home Inventory, or User Preferences groups!")
                     CurrentFileName = curTemp
+                    e.Cancel = True
                 Case Else
                     CurrentFileName = e.Group.Text
             End Select
@@ -244,7 +244,7 @@ Partial Public Class CollectAsst8
         ' Task Performed: Renames the Directory on the disk drive
         ' CurrentFileName is the original Directory name before the Exit Edit Mode
         Try
-            If Trim(e.Group.Text) <> "" Then
+            If Trim(e.Group.Text) <> "" And Trim(e.Group.Text) <> CurrentFileName Then
 
 
                 ' Check to make sure the directory does not exist if it exists error out
@@ -328,6 +328,8 @@ Partial Public Class CollectAsst8
 
 
         Catch ex As Exception
+            ' The file keeps its old name (for example the new name is taken), and so does the item.
+            e.Item.Text = Me.OldName
         End Try
 
     End Sub
@@ -340,8 +342,8 @@ Partial Public Class CollectAsst8
             curTemp = e.Item.Group.Text
             Select Case curTemp
                 Case "Collection"
-                    ' The item removal is never cancelled. If the delete throws, the error is
-                    ' swallowed and the item still leaves the sidebar while the file remains.
+                    ' If the delete throws, the removal is cancelled and the item stays with its
+                    ' file.
                     CurrentFileName = MyGblDataDirectory & MyCurrentGroupFolder & "\" & e.Item.Text & ".cl8"
                 Case Else
                     CurrentFileName = MyGblDataDirectory & MyCurrentGroupFolder & "\" & e.Item.Text & ".cl8"
@@ -351,6 +353,9 @@ Partial Public Class CollectAsst8
             My.Computer.FileSystem.DeleteFile(CurrentFileName)
 
         Catch ex As Exception
+            e.Cancel = True
+            errSM.ErrorCaller = "CollectAsst:Removing Collection" & ex.Message
+            errSM.DisplayMsg(1, 0)
         End Try
     End Sub
 

@@ -355,6 +355,12 @@ Public Class MainProgramTests
             Rename(Main, "C", "Cents")    'the first click opens its window, renaming closes it
             Assert.Empty(Main.MdiChildren)
             Assert.True(File.Exists(Dir & "MyData/Coins/Cents.cl8") And Not File.Exists(Dir & "MyData/Coins/C.cl8"))
+            Rename(Main, "D", "Cents")    'a name that is taken leaves file and item as they were
+            Assert.True(File.Exists(Dir & "MyData/Coins/D.cl8"))
+            Assert.NotNull(BarButton(Main, "D"))
+            PressKey(BarButton(Main, "User Preferences"), Keys.F2)    'a built-in group is not renamed
+            Assert.Equal("You cannot change the group name of the My Collections, My Home Inventory, or User Preferences groups!", LastMessage())
+            Assert.Empty(Main.UBar.Controls.OfType(Of TextBox)())
             Dim First = Main.UBar.Groups("Coins").Items(0).Text
             BarButton(Main, "Coins").Focus()
             For Each Key In {Keys.Down, Keys.Tab, Keys.Up, Keys.Delete}    'to the first item, the second, the first
