@@ -84,7 +84,8 @@ Partial Public Class V8Pref
                     ' *****************************************************
                     UDSUsers.Rows.Clear()
                     ' Users occupy records 4 and up. Each pass reads a record into DBPrefRec
-                    ' before copying its fields into a new grid row.
+                    ' before copying its fields into a new grid row, and the current user's
+                    ' record is read back afterwards for the saves.
                     For k = 4 To DBPrefs.DBInfo.DBNumRecords - 1
                         DBPrefs.DBFileGet(k)
                         DBPrefRec = DBPrefs.DefaultDBRec
@@ -95,6 +96,8 @@ Partial Public Class V8Pref
                         UDSUsers.Rows(UDSUsers.Rows.Count - 1).SetCellValue(2, DBPrefRec.DefPassAct)
                         UDSUsers.Rows(UDSUsers.Rows.Count - 1).SetCellValue(3, Trim(DBPrefRec.DefPassword))
                     Next k
+                    DBPrefs.DBFileGet(MyCurrentUserIndex)
+                    DBPrefRec = DBPrefs.DefaultDBRec
 
                     ' Users were added to UDSUsers in record order starting at record 4, so the
                     ' current user's row is MyCurrentUserIndex minus 4.
@@ -119,7 +122,7 @@ Partial Public Class V8Pref
                         If DBPrefRec.DefQuickAdd >= 0 And DBPrefRec.DefQuickAdd < 3 Then
                             UOptQuickAdd.CheckedIndex = DBPrefRec.DefQuickAdd
                         Else
-                            UOptQuickAdd.CheckedIndex = DBPrefRec.DefQuickAdd
+                            UOptQuickAdd.CheckedIndex = 0
                         End If
 
                         ' Put available choicelist into the UCEComboFile Control

@@ -27,12 +27,12 @@ Partial Public Class V8Pref
                     If Trim(V8ComboRecord.ComboParentDesc) = Trim(txtLinkName.Text) Then
                         RecordGathered = V8ComboRecord.ComboNumFilled
                         RecordGathered = RecordGathered + 1
-                        V8ComboRecord.ComboNumFilled = RecordGathered
-                        V8ComboRecord.ComboDesc(RecordGathered) = txtChoiceName.Text
-                        V8ComboRecord.ComboValue(RecordGathered) = 0
                         If RecordGathered > 64 Then
                             RecordGathered = 64
                         End If
+                        V8ComboRecord.ComboNumFilled = RecordGathered
+                        V8ComboRecord.ComboDesc(RecordGathered) = txtChoiceName.Text
+                        V8ComboRecord.ComboValue(RecordGathered) = Val(Format(txtChoiceValue.Text, "General Number"))
                         V8Combo.DBFilePut(i, V8ComboRecord)
                         RecordFound = True
                         UDSChoices.Rows.Add()
@@ -52,7 +52,7 @@ Partial Public Class V8Pref
                     V8ComboRecord.ComboNumFilled = 0
                     V8ComboRecord.ComboExtra = ""
                     V8ComboRecord.ComboDesc(0) = txtChoiceName.Text
-                    V8ComboRecord.ComboValue(0) = 0
+                    V8ComboRecord.ComboValue(0) = Val(Format(txtChoiceValue.Text, "General Number"))
                     V8ComboRecord.ComboParentDesc = txtLinkName.Text
                     V8Combo.AddRec(V8ComboRecord)
                     UDSChoices.Rows.Add()
@@ -285,6 +285,9 @@ Partial Public Class V8Pref
             DBPrefRec.DefUserName = UTEUserName.Text
             DBPrefRec.DefgblDataDir = UTEDataDir.Text
         Next RecordCounter
+        ' The saves of this window write DBPrefRec as the current user's record.
+        DBPrefs.DBFileGet(MyCurrentUserIndex)
+        DBPrefRec = DBPrefs.DefaultDBRec
     End Sub
 
     Private Sub UBUserModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UBUserModify.Click
@@ -315,6 +318,8 @@ Partial Public Class V8Pref
             End If
 
         Next RecordCounter
+        DBPrefs.DBFileGet(MyCurrentUserIndex)
+        DBPrefRec = DBPrefs.DefaultDBRec
     End Sub
 
 
@@ -341,6 +346,8 @@ Partial Public Class V8Pref
                 Exit For
             End If
         Next RecordCounter
+        DBPrefs.DBFileGet(MyCurrentUserIndex)
+        DBPrefRec = DBPrefs.DefaultDBRec
     End Sub
 
     Private Sub UTEUserName_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UTEUserName.TextChanged
@@ -381,6 +388,8 @@ Partial Public Class V8Pref
             UDSUsers.Rows(UDSUsers.Rows.Count - 1).SetCellValue(2, DBPrefRec.DefPassAct)
             UDSUsers.Rows(UDSUsers.Rows.Count - 1).SetCellValue(3, Trim(DBPrefRec.DefPassword))
         Next ListBoxCounter
+        DBPrefs.DBFileGet(MyCurrentUserIndex)
+        DBPrefRec = DBPrefs.DefaultDBRec
 
         RaiseEvent UpdateUserMenu(UTEUserName.Text)
 

@@ -8,11 +8,11 @@ Partial Public Class V8Pref
 
         Try
 
-            ' Bold is tested before Italic, so a saved font with both flags opens the dialog as
-            ' bold only.
+            ' Bold is tested before Italic, and a saved font with both flags opens the dialog as
+            ' bold italic.
             If Trim(DBPrefRec.DefQRHName) <> "" Then
                 If DBPrefRec.DefQRHBold = True Then
-                    Dim titlefontb As New Font(Trim(DBPrefRec.DefQRHName), DBPrefRec.DefQRHSize, FontStyle.Bold, GraphicsUnit.Point, 0)
+                    Dim titlefontb As New Font(Trim(DBPrefRec.DefQRHName), DBPrefRec.DefQRHSize, If(DBPrefRec.DefQRHItalic, FontStyle.Bold Or FontStyle.Italic, FontStyle.Bold), GraphicsUnit.Point, 0)
                     FontDialog1.Font = titlefontb
                 ElseIf DBPrefRec.DefQRHItalic = True Then
                     Dim titlefontb As New Font(Trim(DBPrefRec.DefQRHName), DBPrefRec.DefQRHSize, FontStyle.Italic, GraphicsUnit.Point, 0)
@@ -174,9 +174,8 @@ Partial Public Class V8Pref
         Select Case UltraOptionSet1.CheckedIndex
             Case 0
                 ' The path is built by plain concatenation, so MainDir must already end with a
-                ' directory separator. Kill raises an error when no file matches, and this method
-                ' has no handler, so the rebuild below runs only when the file existed.
-                Kill(MainDir & "UserPrefs.ms9")
+                ' directory separator. A missing file is no error, and the rebuild below recreates it.
+                System.IO.File.Delete(MainDir & "UserPrefs.ms9")
                 DBPrefs.MainDir = MainDir
                 DBPrefs.FileName = "UserPrefs"
                 DBPrefs.FileExt = ".ms9"

@@ -163,6 +163,7 @@ Public Class PreferencesTests
         Dim Dir As String = NewInstall()
         MakeList(Dir & "Combos/", "Colors", {"Red", "Blue"})
         MakeList(Dir & "Combos/Coins/", "Grades", {"Fine", "VF"})
+        MakeList(Dir & "Combos/Coins/", "LinkTypes", {"Cent"})
         Dim Main = StartMain()
         Try
             Dim W = OpenItem(Main, "Choice Lists")
@@ -208,6 +209,18 @@ Public Class PreferencesTests
 
             Opt(W, "UOptQuickAdd").CheckedIndex = 2
             Assert.Equal(2, UserRecord(Dir).DefQuickAdd)
+
+            'A linked list keeps the values of a new parent's first choice and of the next one
+            Lists.SelectedIndex = Lists.Items.IndexOf("LinkTypes.cb8")
+            Box(W, "txtLinkName").Text = "Cent"
+            For Each Choice In {"Flying Eagle,5", "Indian,7"}
+                Box(W, "txtChoiceName").Text = Choice.Split(","c)(0)
+                Box(W, "txtChoiceValue").Text = Choice.Split(","c)(1)
+                Click(W, "UBAddChoice")
+            Next
+            Rec = ListRec(Dir & "Combos/Coins/", "LinkTypes", 4)
+            Assert.Equal({"Flying Eagle", "Indian"}, Rec.ComboDesc.Take(2))
+            Assert.Equal({5.0, 7.0}, Rec.ComboValue.Take(2))
         Finally
             CloseAll(Main)
         End Try
@@ -336,6 +349,11 @@ Public Class PreferencesTests
             Assert.Equal("Main", UserRecord(Dir, 3).DefUserName)
             Assert.Equal("Main", UserRecord(Dir, 4).DefUserName)
             Assert.Null(Child(Of UserPreferences.V8Pref)(Main))
+            W = OpenRepair(Main)    'and so does a missing one
+            Opt(W, "UltraOptionSet1").CheckedIndex = 0
+            File.Delete(Dir & "UserPrefs.ms9")
+            Click(W, "UBFixNow")
+            Assert.Equal(5, UserPrefs(Dir).DBInfo.DBNumRecords)
         Finally
             CloseAll(Main)
         End Try
