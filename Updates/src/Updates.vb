@@ -90,7 +90,7 @@ Public Class Updates
         End Try
     End Sub
 
-    Private Sub UPNow0_Click(sender As System.Object, e As System.EventArgs) Handles UBNow7.Click, UBNow6.Click, UBNow2.Click, UBNow1.Click, UPNow0.Click, UBDirectLink5.Click, UBDirectLink4.Click, UBDirectLink3.Click, UBDirectLink2.Click, UBDirectLink1.Click
+    Private Sub UpdateNowOrDirectLink_Click(sender As System.Object, e As System.EventArgs) Handles UBNow7.Click, UBNow6.Click, UBNow2.Click, UBNow1.Click, UPNow0.Click, UBDirectLink5.Click, UBDirectLink4.Click, UBDirectLink3.Click, UBDirectLink2.Click, UBDirectLink1.Click
         UpdateNowProcess(sender.Tag)
     End Sub
     Private Sub UpdateNowProcess(whichOne As Integer)
