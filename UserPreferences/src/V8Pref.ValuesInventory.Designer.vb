@@ -10,7 +10,6 @@ Imports System.Drawing
 Imports System.ComponentModel
 Partial Public Class V8Pref
     Inherits DisplayWin.DisplayWin
-#Region "Inject Methods"
     Private Sub InitializeComponentPart3()
         Dim Appearance1 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
         Dim Appearance2 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance()
@@ -593,5 +592,4 @@ Partial Public Class V8Pref
         UOSCOLLECT.CheckedIndex = 0
         UOSCOLLECT.ItemOrigin = New System.Drawing.Point(5, 0)
     End Sub
-#End Region
 End Class
