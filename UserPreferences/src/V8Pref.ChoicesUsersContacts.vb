@@ -265,7 +265,7 @@ Partial Public Class V8Pref
         End If
     End Sub
 
-    Private Sub UCBUsers_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UCBUsers.TextChanged
+    Private Sub UCBUsers_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UCBUsers.TextChanged
         Dim RecordCounter As Integer
 
         For RecordCounter = 4 To DBPrefs.DBInfo.DBNumRecords - 1
@@ -350,7 +350,7 @@ Partial Public Class V8Pref
         DBPrefRec = DBPrefs.DefaultDBRec
     End Sub
 
-    Private Sub UTEUserName_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UTEUserName.TextChanged
+    Private Sub UTEUserName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UTEUserName.TextChanged
         UTEDataDir.Text = MainDir & Trim(UTEUserName.Text) & "\"
     End Sub
 
