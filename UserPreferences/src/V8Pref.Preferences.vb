@@ -126,9 +126,8 @@ Partial Public Class V8Pref
                         End If
 
                         ' Put available choicelist into the UCEComboFile Control
-                        Dim myTempdirectory As String
+                        Dim FolderName As String
 
-                        list = New ArrayList
                         list = ArrayList.Adapter(My.Computer.FileSystem.GetDirectories(MainDir & "Combos\"))
 
                         ' The band is reset before the column is added, so reloading the tab never
@@ -145,21 +144,21 @@ Partial Public Class V8Pref
 
                         For kk = 0 To list.Count - 1
                             MemberName = list(kk).ToString()
-                            myTempdirectory = ""
+                            FolderName = ""
                             ' Characters are collected and the collection restarts at each
                             ' backslash, so only the text after the last one remains. For example,
                             ' a path ending in Combos\Coins yields Coins.
                             For j = 1 To Len(MemberName)
-                                myTempdirectory = myTempdirectory & Mid(MemberName, j, 1)
+                                FolderName = FolderName & Mid(MemberName, j, 1)
                                 If Mid(MemberName, j, 1) = IO.Path.DirectorySeparatorChar Then
-                                    myTempdirectory = ""
+                                    FolderName = ""
                                 End If
                             Next j
 
                             ' Set the data into the UDS
                             UDSEditCombos.Rows.Add()
                             RowC = UDSEditCombos.Rows(kk + 1)
-                            RowC.Item("ComboDirs") = myTempdirectory
+                            RowC.Item("ComboDirs") = FolderName
                         Next kk
 
                     Catch ex As Exception
@@ -347,8 +346,7 @@ Partial Public Class V8Pref
         ' -------------------------------------------------------------------------------------------
 
         ' define local variables
-        Dim Temp As Integer
-        Dim tempA As Integer
+        Dim UpdateValuesMode As Integer
 
         ' *****************************************************
         ' Alternate Spots and Update Values List Preferences
@@ -367,17 +365,17 @@ Partial Public Class V8Pref
 
         ' Alternate Values, are used to fill in blank fields during valuing procedures
 
-        Temp = 2 * UOSCDN.CheckedIndex
-        ' DefUpdateValuesMode packs two settings: Temp starts at twice the UOSCDN option, and 1 is
+        UpdateValuesMode = 2 * UOSCDN.CheckedIndex
+        ' DefUpdateValuesMode packs two settings: it starts at twice the UOSCDN option, and 1 is
         ' added when the lower grade box is cleared. For example, option 1 with the box cleared
         ' saves 3. LoadCurrentPrefs reads only the option back from this value, and the box itself
         ' is stored separately in DefAltVal(0).
         If ULCheckLowerGrade.Checked = True Then
             DBPrefRec.DefAltVal(0) = True
-            Temp = Temp + 0
+            UpdateValuesMode = UpdateValuesMode + 0
         Else
             DBPrefRec.DefAltVal(0) = False
-            Temp = Temp + 1
+            UpdateValuesMode = UpdateValuesMode + 1
         End If
 
         If ULCheckBullion.Checked = True Then
@@ -398,9 +396,7 @@ Partial Public Class V8Pref
             DBPrefRec.DefAltVal(3) = False
         End If
 
-        tempA = CShort(DBPrefRec.DefAltVal(2))
-
-        DBPrefRec.DefUpdateValuesMode = Temp
+        DBPrefRec.DefUpdateValuesMode = UpdateValuesMode
 
         ' *****************************************************
         ' VALUE MULTIPLIERS
@@ -631,12 +627,11 @@ Partial Public Class V8Pref
         Dim RowC As UltraDataRow
         Dim list As ArrayList
         Dim MemberName As String
-        Dim myTemp As String
+        Dim ListFileName As String
 
         Try
 
             ' Put available choicelist into the UCEComboFile Control
-            list = New ArrayList
 
             ' The folder chosen here is kept in MyActiveDirectory, and its files fill the list
             ' grid.
@@ -662,18 +657,18 @@ Partial Public Class V8Pref
             ' LoadCurrentPrefs.
             For i = 0 To list.Count - 1
                 MemberName = list(i).ToString()
-                myTemp = ""
+                ListFileName = ""
                 For j = 1 To Len(MemberName)
-                    myTemp = myTemp & Mid(MemberName, j, 1)
+                    ListFileName = ListFileName & Mid(MemberName, j, 1)
                     If Mid(MemberName, j, 1) = IO.Path.DirectorySeparatorChar Then
-                        myTemp = ""
+                        ListFileName = ""
                     End If
                 Next j
 
                 ' Set the data into the UDS
                 UDSEditCombosDetail.Rows.Add()
                 RowC = UDSEditCombosDetail.Rows(i)
-                RowC.Item("ComboDirs") = myTemp
+                RowC.Item("ComboDirs") = ListFileName
             Next i
 
             UComboFile.Text = ""
