@@ -180,7 +180,7 @@ Partial Public Class CollectAsst8
                     Exit Select
             End Select
             If GoodToGo = True Then
-                DatabaseToolStripMenuItem_Click(sender, e)
+                DatabaseMenuItem_Click(sender, e)
             Else
                 'Add the items to the open collection.
                 If Me.MyRecentCollectionName <> "" Then
@@ -410,11 +410,11 @@ Partial Public Class CollectAsst8
                     Exit Select
             End Select
             ' Stored before either branch, so it still holds AddPlace when
-            ' DatabaseToolStripMenuItem_Click runs. Only the open-collection branch resets it,
+            ' DatabaseMenuItem_Click runs. Only the open-collection branch resets it,
             ' whether the add succeeds or a child throws.
             AddingSubItem = AddPlace
             If GoodToGo = True Then
-                DatabaseToolStripMenuItem_Click(sender, e)
+                DatabaseMenuItem_Click(sender, e)
             Else
                 'Add the items to the open collection.
                 If Me.MyRecentCollectionName <> "" Then

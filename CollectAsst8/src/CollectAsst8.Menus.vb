@@ -18,7 +18,7 @@ Partial Public Class CollectAsst8
     ''' counts as a match when CheckContents accepts the same string that a new window gets as
     ''' Contents, so those two strings must stay equal.
     ''' </summary>
-    Private Sub DatabaseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DatabaseMenuItem.Click
+    Private Sub DatabaseMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DatabaseMenuItem.Click
         Dim WindowFound As Boolean = False
         Try
             Dim frm, TmpForm As Form
@@ -111,7 +111,7 @@ Partial Public Class CollectAsst8
             AddingSubItem = -1
         End Try
     End Sub
-    Private Sub HistoryToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CreateHistoryRecordToolStripMenuItem1.Click, ViewHistoryToolStripMenuItem.Click
+    Private Sub CreateOrViewHistoryMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CreateHistoryRecordToolStripMenuItem1.Click, ViewHistoryToolStripMenuItem.Click
         Dim WindowFound As Boolean = False
         Try
             Dim frm, TmpForm As Form
@@ -203,7 +203,7 @@ Partial Public Class CollectAsst8
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BackupMenuItem.Click
+    Private Sub BackupMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BackupMenuItem.Click
         Dim WindowFound As Boolean = False
         Try
             Dim frm, TmpForm As Form
@@ -333,7 +333,7 @@ Partial Public Class CollectAsst8
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub NewSearchToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewSearchMenuItem.Click
+    Private Sub NewSearchMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewSearchMenuItem.Click
         OpenNewSearchWindow()
     End Sub
 
