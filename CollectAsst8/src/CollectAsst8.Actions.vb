@@ -15,8 +15,8 @@ Partial Public Class CollectAsst8
         ' password, "Select " picks a type, and any other caption creates a new collection.
         ' Captions such as "Enter a name for the new collection" must not start with either
         ' prefix.
-        Dim MyClicked As String = Mid(UGBPassword.Text, 1, 7)
-        If MyClicked = "Enter P" Then
+        Dim CaptionPrefix As String = Mid(UGBPassword.Text, 1, 7)
+        If CaptionPrefix = "Enter P" Then
             ' Both sides are trimmed, so leading and trailing spaces are ignored, but the
             ' comparison is case-sensitive.
             If Trim(UTEPass.Text) = Trim(CurrentDBPrefRec.DefPassword) Then
@@ -50,7 +50,7 @@ Partial Public Class CollectAsst8
             End If
             Exit Sub
         End If
-        If MyClicked = "Select " Then
+        If CaptionPrefix = "Select " Then
             Dim selectedType As String = Trim(UCECollectibleType.Text)
             ' An empty type or the "select..." placeholder is rejected. The six-character check is
             ' case-sensitive.

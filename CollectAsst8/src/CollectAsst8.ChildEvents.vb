@@ -132,17 +132,17 @@ Partial Public Class CollectAsst8
                 End Try
             Next
             If FormExists = False Then
-                Dim BGNewCollection As New ClassLibrary2.BigPicture
-                BGNewCollection.MdiParent = Me
-                BGNewCollection.Text = FileName
-                BGNewCollection.Contents = Trim(FileName)
-                BGNewCollection.Group = "Menu"
-                BGNewCollection.ReOpen = False
-                BGNewCollection.MagNum = Magnify
-                BGNewCollection.SlotNum = Slot
-                BGNewCollection.CollectibleType = CollectibleT
-                BGNewCollection.MainDir = MyGblMainDirectory
-                BGNewCollection.Show()
+                Dim BigPictureForm As New ClassLibrary2.BigPicture
+                BigPictureForm.MdiParent = Me
+                BigPictureForm.Text = FileName
+                BigPictureForm.Contents = Trim(FileName)
+                BigPictureForm.Group = "Menu"
+                BigPictureForm.ReOpen = False
+                BigPictureForm.MagNum = Magnify
+                BigPictureForm.SlotNum = Slot
+                BigPictureForm.CollectibleType = CollectibleT
+                BigPictureForm.MainDir = MyGblMainDirectory
+                BigPictureForm.Show()
             End If
         Catch ex As Exception
 

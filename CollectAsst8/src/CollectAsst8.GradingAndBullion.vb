@@ -30,7 +30,7 @@ Partial Public Class CollectAsst8
     ''' </summary>
     Public Function GetGradeAbbr(ByVal inG As String, ByVal inD As String) As String
         Dim i As Integer
-        Dim Temp As Integer
+        Dim CoinYear As Integer
         'year variable
         Dim GCoins(150) As String 'Array of Coins Guide Codes
         Dim GCoinNames(132) As String 'Array of Coin Guide Names      
@@ -38,8 +38,8 @@ Partial Public Class CollectAsst8
         ' before the failure, or "".
         On Error Resume Next
         ' Val reads only leading digits, so "1856" and "1856-S" both give 1856. When no number can
-        ' be read, Temp stays 0 and every "Temp < year" test below takes its earlier-year branch.
-        Temp = Val(Format(inD, "General Number"))
+        ' be read, CoinYear stays 0 and every "CoinYear < year" test below takes its earlier-year branch.
+        CoinYear = Val(Format(inD, "General Number"))
         GetGradeAbbr = ""
         GCoinNames(91) = "Half Cent-Liberty Cap"
         GCoinNames(92) = "Half Cent-Draped Bust"
@@ -47,7 +47,7 @@ Partial Public Class CollectAsst8
         GCoinNames(94) = "Half Cent-Coronet"
         ' Only the exact year 1793 takes the first code; every other year, including 0, takes the
         ' second.
-        If Temp = 1793 Then
+        If CoinYear = 1793 Then
             GCoins(91) = "hc193"
         Else
             GCoins(91) = "hc197"
@@ -77,13 +77,13 @@ Partial Public Class CollectAsst8
         GCoins(102) = "hdlir"
         ' Each date split compares against the first year of the later design, so that year itself
         ' falls into the Else branch. For example, 1797 gives "hdele".
-        If Temp < 1797 Then
+        If CoinYear < 1797 Then
             GCoins(103) = "hdrst"
         Else
             GCoins(103) = "hdele"
         End If
         GCoins(104) = "hdast"
-        If Temp < 1860 Then
+        If CoinYear < 1860 Then
             GCoins(105) = "hdi59"
         Else
             GCoins(105) = "hdi73"
@@ -93,7 +93,7 @@ Partial Public Class CollectAsst8
         GCoins(9) = "_auic"
         GCoinNames(106) = "Dime-Draped Bust"
         GCoinNames(107) = "Dime-Capped Bust"
-        If Temp < 1798 Then
+        If CoinYear < 1798 Then
             GCoins(106) = "dd_97"
         Else
             GCoins(106) = "dhi07"
@@ -110,7 +110,7 @@ Partial Public Class CollectAsst8
         GCoins(111) = "hc_39"
         GCoinNames(112) = "Gold $1-Coronet"
         GCoinNames(113) = "Gold $1-Indian"
-        If Temp < 1854 Then
+        If CoinYear < 1854 Then
             GCoins(112) = "_lee1"
         Else
             GCoins(112) = "_lee2"
@@ -138,7 +138,7 @@ Partial Public Class CollectAsst8
         GCoinNames(122) = "Gold $5-Classic Head"
         GCoinNames(123) = "Gold $5-Coronet"
         GCoinNames(124) = "Gold $5-Indian Head"
-        If Temp < 1797 Then
+        If CoinYear < 1797 Then
             GCoins(125) = "_oale"
         Else
             GCoins(125) = "_orle"
@@ -155,12 +155,12 @@ Partial Public Class CollectAsst8
         ' Quarters
         GCoinNames(130) = "Quarter-Draped Bust"
         GCoinNames(131) = "Quarter-Capped Bust"
-        If Temp < 1797 Then
+        If CoinYear < 1797 Then
             GCoins(130) = "qep96"
         Else
             GCoins(130) = "qea07"
         End If
-        If Temp < 1829 Then
+        If CoinYear < 1829 Then
             GCoins(131) = "qep28"
         Else
             GCoins(131) = "qep38"
@@ -168,7 +168,7 @@ Partial Public Class CollectAsst8
         GCoins(18) = "_aua8"
         GCoins(37) = "_brht"
         ' Same year split as above, written on one line.
-        If Temp < 1860 Then GCoins(39) = "dsb59" Else GCoins(39) = "dsb91"
+        If CoinYear < 1860 Then GCoins(39) = "dsb59" Else GCoins(39) = "dsb91"
         GCoins(40) = "qee91"
         GCoins(42) = "hly91"
         GCoins(45) = "_aity"
@@ -289,7 +289,7 @@ Partial Public Class CollectAsst8
     ''' the current type, date and grade.
     ''' </summary>
     Private Sub UpdateGraderVariety()
-        Dim i As Boolean
+        Dim Matches As Boolean
         Dim DupForm As Boolean
         DupForm = False
         Try
@@ -297,8 +297,8 @@ Partial Public Class CollectAsst8
             ' next child.
             For Each ChildForm As DisplayWin.DisplayWin In Me.MdiChildren
                 Try ' try to close it if already open and update
-                    i = ChildForm.CheckContents("GRADINGASSISTANT")
-                    If i = True Then
+                    Matches = ChildForm.CheckContents("GRADINGASSISTANT")
+                    If Matches = True Then
                         ChildForm.Close()
                     End If
                 Catch ex As Exception
@@ -333,14 +333,14 @@ Partial Public Class CollectAsst8
     ''' folder.
     ''' </summary>
     Private Sub UpdateGraderVarietyII()
-        Dim i As Boolean
+        Dim Matches As Boolean
         Dim DupForm As Boolean
         DupForm = False
         Try
             For Each ChildForm As DisplayWin.DisplayWin In Me.MdiChildren
                 Try ' try to close it if already open and update
-                    i = ChildForm.CheckContents("GRADINGASSISTANTII")
-                    If i = True Then
+                    Matches = ChildForm.CheckContents("GRADINGASSISTANTII")
+                    If Matches = True Then
                         ChildForm.Close()
                     End If
                 Catch ex As Exception
@@ -374,14 +374,14 @@ Partial Public Class CollectAsst8
     ''' Any open variety card is closed, and a fresh one is opened for the current coin date.
     ''' </summary>
     Private Sub DisplayVariety()
-        Dim i As Boolean
+        Dim Matches As Boolean
         Dim DupForm As Boolean
         DupForm = False
         Try
             For Each ChildForm As DisplayWin.DisplayWin In Me.MdiChildren
                 Try ' try to close it if already open and update
-                    i = ChildForm.CheckContents("Top100")
-                    If i = True Then
+                    Matches = ChildForm.CheckContents("Top100")
+                    If Matches = True Then
                         ChildForm.Close()
                     End If
                 Catch ex As Exception
@@ -497,13 +497,13 @@ Partial Public Class CollectAsst8
         Dim ChildFormTL As DisplayTimeline.DisplayTimeline
         Dim ChildFormSpec As DisplaySpec.DisplaySpec
         Dim ChildFormSpec2 As DisplaySpec.DisplaySpec
-        Dim Chartcurr As Boolean
+        Dim Matches As Boolean
         DupForm = False 'set up display
         Try
             For Each ChildForm As DisplayWin.DisplayWin In Me.MdiChildren
                 Try ' bring it to the front if already open
-                    Chartcurr = ChildForm.CheckContents(Caller)
-                    If Chartcurr = True Then
+                    Matches = ChildForm.CheckContents(Caller)
+                    If Matches = True Then
                         TempForm = ChildForm
                         DupForm = True
                         TempForm.ReOpen = True

@@ -306,7 +306,7 @@ Partial Public Class CollectAsst8
     End Sub
     Private Sub ValidateAllCollections()
         ' True here means collectType matched one of the defined collectible types.
-        Dim newCollectibleType As Boolean
+        Dim knownCollectibleType As Boolean
         Dim iCount As Integer
         Dim numRecs As Long
         Dim countA As Integer
@@ -348,7 +348,7 @@ Partial Public Class CollectAsst8
                     collect.DB_V5CB0DBInit()
                     collect.DBFileGetHdr()
                     collectHeader = collect.CollectHeaderDBRec
-                    newCollectibleType = False
+                    knownCollectibleType = False
                     'see if the collectible has an actual type and match it to collection
                     collectibleType = Trim(collectHeader.CollectibleTypeName)
                     collectType = Trim(collectHeader.CollectType)
@@ -363,17 +363,17 @@ Partial Public Class CollectAsst8
                     Else
                         ' With no types defined, this loop never runs, so the first collection
                         ' triggers the prompt.
-                        newCollectibleType = False
+                        knownCollectibleType = False
                         For countA = 0 To UDSCollectibles.Rows.Count - 1
                             If Trim(UDSCollectibles.Rows(countA).GetCellValue(0)) = collectType Then
-                                newCollectibleType = True
+                                knownCollectibleType = True
                                 Exit For
                             End If
                         Next
                         ' The first unmatched collection stops the whole pass. Its name is kept in
                         ' RepairFileName for FixHeader, and files after it are not checked until
                         ' the pass is run again.
-                        If newCollectibleType = False Then
+                        If knownCollectibleType = False Then
                             RepairFileName = collectibleName
                             UGBPassword.Visible = True
                             UBEnter.Enabled = True

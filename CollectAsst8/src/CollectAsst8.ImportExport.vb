@@ -212,7 +212,7 @@ Partial Public Class CollectAsst8
                 ' there are skipped without any message.
                 ColName = Trim$(MyGblDataDirectory) & "My Collections\" & Trim$(CollectionName) & ".cl8"
 
-                Dim test1 As Boolean
+                Dim RecordSaved As Boolean
                 If File.Exists(ColName) Then
                     myV5DB0.MainDir = MyGblDataDirectory + "My Collections\"
                     myV5DB0.FileName = CollectionName
@@ -224,7 +224,7 @@ Partial Public Class CollectAsst8
                     ' any other value, blank included, updates an existing coin.
                     Select Case collCleanName
                         Case "Add"
-                            test1 = myV5DB0.AddUniqueRecord(newColId, Denomination, RN_LowNumber, DesignFull, CondName, PurchasePrice,
+                            RecordSaved = myV5DB0.AddUniqueRecord(newColId, Denomination, RN_LowNumber, DesignFull, CondName, PurchasePrice,
                                                   DateSold, DatePurchased, MS63_Population,
                                                   VF20_Population, EF40_Population,
                                                   AU50_Population, Coin_Set, NumberinGroup, FS_Population, Seller, NumberSold, MintName, RN_HighNumber, Good_Population, Proof65_Deep_Population, MS65_Population, Proof70_Population)
@@ -241,7 +241,7 @@ Partial Public Class CollectAsst8
                             Dim CoinID As Long
                             CoinID = myV5DB0.IsUniqueCoinInCollection(newColId, Denomination, RN_LowNumber, DesignFull, CondName, DesignBase, MS63_Population)
                             If CoinID > 0 Then
-                                test1 = myV5DB0.UpdateUniqueRecord(CoinID, PurchasePrice,
+                                RecordSaved = myV5DB0.UpdateUniqueRecord(CoinID, PurchasePrice,
                                                  DateSold, DatePurchased, MS63_Population,
                                                  VF20_Population, EF40_Population, AU50_Population,
                                                  Coin_Set, NumberinGroup, FS_Population, Seller, NumberSold,
@@ -292,18 +292,18 @@ Partial Public Class CollectAsst8
         AdminMode = True
     End Sub
     Sub checkforAutoBackup()
-        Dim BackupFileName As String
+        Dim BackupFolderName As String
         Try
             ' The folder is named by four-digit year and two-digit month, so month 3 gives
             ' "-03". One folder per calendar month makes this run at most once a month.
-            BackupFileName = "Backup-" & Format$(Year(Today), "0000") & "-" & Format$(Month(Today), "00")
+            BackupFolderName = "Backup-" & Format$(Year(Today), "0000") & "-" & Format$(Month(Today), "00")
             ' If this month's folder already exists, nothing is copied, even when an earlier
             ' copy stopped part way.
-            If Directory.Exists(MyGblMainDirectory & "AutomaticBackups\" & BackupFileName) Then
+            If Directory.Exists(MyGblMainDirectory & "AutomaticBackups\" & BackupFolderName) Then
                 Exit Sub
             End If
             ' Copy errors are swallowed, so a failed backup shows nothing to the user.
-            FileIO.FileSystem.CopyDirectory(MyGblMainDirectory & "MyData", MyGblMainDirectory & "AutomaticBackups\" & BackupFileName & "\MyData")
+            FileIO.FileSystem.CopyDirectory(MyGblMainDirectory & "MyData", MyGblMainDirectory & "AutomaticBackups\" & BackupFolderName & "\MyData")
         Catch ex As Exception
         End Try
     End Sub

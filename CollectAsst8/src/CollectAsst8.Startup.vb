@@ -67,7 +67,7 @@ Partial Public Class CollectAsst8
         End Try
     End Sub
     Private Sub CollectAsst8_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim FilesArray2 As New ArrayList
+        Dim VideoFiles As New ArrayList
         Dim FoldersArray As New ArrayList
         Try
 
@@ -355,12 +355,12 @@ Partial Public Class CollectAsst8
             QRSDB.FileExt = ".qs8"
             QRSDB.FileName = "AllCollectibles"
             QRSDB.DB_QuickSearchDBInit()
-            Dim i0 As Integer
+            Dim SearchIndex As Integer
             ' Reads every second record from record 3 onward, so records 0 to 2 and the
             ' even-numbered records are never shown as searches. With fewer than five records the
             ' loop does not run.
-            For i0 = 3 To QRSDB.DBInfo.DBNumRecords - 2 Step 2
-                QRSDB.DBFileGet(i0)
+            For SearchIndex = 3 To QRSDB.DBInfo.DBNumRecords - 2 Step 2
+                QRSDB.DBFileGet(SearchIndex)
                 QRSRecord0 = QRSDB.QuickRSRec0
                 If Trim(QRSRecord0.QType) = "Search" Then
                     SavedQuicksearchesToolStripMenuItem.DropDownItems.Add(Trim(QRSRecord0.QRName))
@@ -375,30 +375,30 @@ Partial Public Class CollectAsst8
 
             ' Cleared first so the type list holds only what is found in Video now.
             Me.UDSCollectibles.Rows.Clear()
-            FilesArray2 = ArrayList.Adapter(My.Computer.FileSystem.GetFiles( _
+            VideoFiles = ArrayList.Adapter(My.Computer.FileSystem.GetFiles( _
                 Trim(MyGblMainDirectory) & "Video\"))
-            Dim X2 As Integer
-            Dim Collect2 As String
-            Collect2 = ""
-            For X2 = 0 To FilesArray2.Count - 1
-                Collect2 = My.Computer.FileSystem.GetName(FilesArray2(X2))
+            Dim FileIndex As Integer
+            Dim CollectibleName As String
+            CollectibleName = ""
+            For FileIndex = 0 To VideoFiles.Count - 1
+                CollectibleName = My.Computer.FileSystem.GetName(VideoFiles(FileIndex))
                 ' Length over 4 leaves at least one character before ".vsd". For example,
                 ' "Coin.vsd" (length 8) gives Mid(6, 3) = "vsd" and Mid(1, 4) = "Coin". The
                 ' comparison is case-sensitive, so "VSD" is not listed.
-                If Len(Collect2) > 4 Then 'At least one in name
-                    If (Mid(Collect2, Len(Collect2) - 2, 3)) = "vsd" Then
-                        Collect2 = Mid(Collect2, 1, Len(Collect2) - 4)
-                        If Collect2 <> "All" And Collect2 <> "Generic" Then
+                If Len(CollectibleName) > 4 Then 'At least one in name
+                    If (Mid(CollectibleName, Len(CollectibleName) - 2, 3)) = "vsd" Then
+                        CollectibleName = Mid(CollectibleName, 1, Len(CollectibleName) - 4)
+                        If CollectibleName <> "All" And CollectibleName <> "Generic" Then
                             Me.UDSCollectibles.Rows.Add()
                             'New code to use UDS data source for combo
-                            Me.UDSCollectibles.Rows(UDSCollectibles.Rows.Count - 1).SetCellValue(0, Collect2)
+                            Me.UDSCollectibles.Rows(UDSCollectibles.Rows.Count - 1).SetCellValue(0, CollectibleName)
                         End If
                     End If
                 End If
             Next
             ' When only one collection type exists, it is selected and the type combo is hidden.
             If UDSCollectibles.Rows.Count = 1 Then   'This is a planned collction
-                Me.UCECollectibleType.Text = Collect2
+                Me.UCECollectibleType.Text = CollectibleName
                 Me.UCECollectibleType.SelectedIndex = 0
                 Me.UCECollectibleType.Visible = False
             End If
