@@ -209,7 +209,7 @@ Partial Public Class CollectAsst8
             End If
         Catch ex As Exception
             errSM.ErrorCaller = "CollectAsst: AddItemsToCollection " & ex.Message
-            errSM.DisplaySilentMsg(7, 0)
+            errSM.DisplaySilentMsg(ErrorMsg.ErrorMsg.msError, ErrorMsg.ErrorMsg.msShow)
         End Try
 
     End Sub

@@ -403,7 +403,7 @@ Partial Public Class CollectAsst8
         Catch exp As Exception
             ' This outer handler covers a failure to list the group folder.
             errSM.ErrorCaller = "CollectAsst: ValidateCollectibles"
-            errSM.DisplaySilentMsg(7, 0)
+            errSM.DisplaySilentMsg(ErrorMsg.ErrorMsg.msError, ErrorMsg.ErrorMsg.msShow)
         End Try
     End Sub
     ''' <summary>
@@ -517,8 +517,7 @@ Partial Public Class CollectAsst8
     Private Sub CheckForMobileDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(MyGblMainDirectory & "\transfer\CAAllCollectionsFromMobile.txt") Then
             Dim mergeIn As Integer = MsgBox("Mobile Data Found, Do you wish us to merge with data in Collector's Assistant?", MsgBoxStyle.YesNo)
-            ' 6 is the Yes result of MsgBox.
-            If mergeIn = 6 Then
+            If mergeIn = MsgBoxResult.Yes Then
                 reconcileImportedData()
             End If
         Else

@@ -254,7 +254,7 @@ Partial Public Class CollectAsst8
             UEGImport.Visible = False
         Catch ex As Exception
             errSM.ErrorCaller = "CollectAsst: Merge Mobile Data"
-            errSM.DisplaySilentMsg(7, 0)
+            errSM.DisplaySilentMsg(ErrorMsg.ErrorMsg.msError, ErrorMsg.ErrorMsg.msShow)
         End Try
 
     End Sub

@@ -541,7 +541,7 @@ Partial Public Class CollectAsst8
 
         Catch ex As Exception
             errSM.ErrorCaller = "CollectAsst: PopulateCollectionData"
-            errSM.DisplaySilentMsg(7, 0)
+            errSM.DisplaySilentMsg(ErrorMsg.ErrorMsg.msError, ErrorMsg.ErrorMsg.msShow)
         End Try
 
     End Sub

@@ -341,7 +341,7 @@ Partial Public Class CollectAsst8
                 ' Failures while merging reports or labels are reported, and Load then goes on.
                 errSM.ErrorCaller = "CollectAsst: Updating lbl and rpt"
                 MsgBox("Exception - updating video files" & ex.ToString)
-                errSM.DisplaySilentMsg(7, 0)
+                errSM.DisplaySilentMsg(ErrorMsg.ErrorMsg.msError, ErrorMsg.ErrorMsg.msShow)
             End Try
             'Now Quick Search
             ReDim QRSRecord0.QSSelValue(16)
@@ -569,7 +569,7 @@ Partial Public Class CollectAsst8
         Catch ex As Exception
             errSM.ErrorCaller = "CollectAsst: Load"
             MsgBox("Exception - collect Asst load" & ex.ToString)
-            errSM.DisplaySilentMsg(7, 0)
+            errSM.DisplaySilentMsg(ErrorMsg.ErrorMsg.msError, ErrorMsg.ErrorMsg.msShow)
         End Try
     End Sub
 
