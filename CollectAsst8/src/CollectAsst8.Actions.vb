@@ -558,8 +558,6 @@ Partial Public Class CollectAsst8
         Next MyForm
     End Sub
     Private Sub UpdateLink(ByVal passedLink As String)
-        Dim PassedFullText As String
-        PassedFullText = passedLink
         ' Set by ShowWebBrowser. When true, the link is attached as new; otherwise it replaces the
         ' existing link.
         If AddNewLink = True Then
@@ -570,7 +568,7 @@ Partial Public Class CollectAsst8
                     Dim goodItem As Boolean = MyForm.CheckContents(Me.MyRecentCollectionName)
                     If goodItem = True Then
                         Dim DForm As DisplayCollect.DisplayCollect = CType(MyForm, DisplayCollect.DisplayCollect)
-                        DForm.AttachLink(PassedFullText)
+                        DForm.AttachLink(passedLink)
                         Exit For
                     End If
                 Catch ex As Exception
@@ -587,7 +585,7 @@ Partial Public Class CollectAsst8
                         Dim goodItem As Boolean = MyForm.CheckContents(Me.MyRecentCollectionName)
                         If goodItem = True Then
                             Dim DForm As DisplayCollect.DisplayCollect = CType(MyForm, DisplayCollect.DisplayCollect)
-                            DForm.ModifyLink(PassedFullText)
+                            DForm.ModifyLink(passedLink)
                             Exit For
                         End If
                     Catch ex As Exception

@@ -225,7 +225,6 @@ Partial Public Class CollectAsst8
         btnSort.Text = "Sort " & Mid(CollectibleName, 1, 9)
     End Sub
     Private Sub UpdateCurrentPreferences()
-        Dim UserPrefDBInidata As New ArrayList
         ' This array size survives only when no record is loaded below, because a loaded record
         ' replaces CurrentDBPrefRec entirely.
         ReDim CurrentDBPrefRec.DefAltVal(3)
@@ -446,7 +445,6 @@ Partial Public Class CollectAsst8
         End Try
     End Sub
     Private Sub GradingAssisantIIToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GradingAssisantIIToolStripMenuItem.Click
-        Dim currentcoll As New Microsoft.VisualBasic.FileIO.FileSystem
         Try
             UEGNewUser.Visible = False
             ' The flag is set only when the folder is there. Otherwise nothing is opened.
@@ -461,7 +459,6 @@ Partial Public Class CollectAsst8
         End Try
     End Sub
     Private Sub GradingAssistantToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GradingAssistantToolStripMenuItem.Click
-        Dim currentcoll As New Microsoft.VisualBasic.FileIO.FileSystem
         Try
             UEGNewUser.Visible = False
             GraderOpen = True

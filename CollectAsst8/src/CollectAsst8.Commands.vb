@@ -41,10 +41,10 @@ Partial Public Class CollectAsst8
                             colProc.ProcHistoricalValues(CStr(currentCoinNum), MyRecentCollectionType)
                             colProc.GroupFolder = MyCurrentGroupFolder
                             Proced = True
-                            colProc.ReOpen = CStr(True)
+                            colProc.ReOpen = True
                             colProc.Focus()
                         Else
-                            MyDispWin.ReOpen = CStr(True)
+                            MyDispWin.ReOpen = True
                             Proced = True
                             MyDispWin.Focus()
                         End If
@@ -67,7 +67,7 @@ Partial Public Class CollectAsst8
                         MyInsureEstate.Contents = Caller
                         MyInsureEstate.MainDir = MyGblMainDirectory
                         MyInsureEstate.Group = "Menu"
-                        MyInsureEstate.ReOpen = CStr(False)
+                        MyInsureEstate.ReOpen = False
                         MyInsureEstate.UserIndex = MyCurrentUserIndex
                         MyInsureEstate.GblMainDirectory = MyGblMainDirectory
                         MyInsureEstate.GblDataDirectory = MyGblDataDirectory
@@ -81,14 +81,14 @@ Partial Public Class CollectAsst8
                         MyCollectionProcessing.Contents = Caller
                         MyCollectionProcessing.MainDir = MyGblMainDirectory
                         MyCollectionProcessing.Group = "Menu"
-                        MyCollectionProcessing.ReOpen = CStr(False)
+                        MyCollectionProcessing.ReOpen = False
                         MyCollectionProcessing.UserIndex = MyCurrentUserIndex                 ' Input Current User Number into CollectionProcessing Window
                         MyCollectionProcessing.PrinterName = MyPrinter                         'Set CollectionProcessing Window to the current printer name
                         MyCollectionProcessing.GroupFolder = MyCurrentGroupFolder
-                        MyCollectionProcessing.SpotGold = CType(CurrentDBPrefRec.DefSpotGold, Double)                       ' Input the Spot Price of Gold into CollectionProcessing Window
-                        MyCollectionProcessing.SpotSilver = CType(CurrentDBPrefRec.DefSpotSilver, Double)         ' Input the Spot Price of Silver into CollectionProcessing Window
-                        MyCollectionProcessing.SpotPlatinum = CType(CurrentDBPrefRec.DefSpotPlatinum, Double)      'Input the Spot Price of Platinum into CollectionProcessing Window
-                        MyCollectionProcessing.SpotPalladium = CType(CurrentDBPrefRec.DefSpotPalladium, Double)       'Input the Spot Price of Palladium into CollectionProcessing Window
+                        MyCollectionProcessing.SpotGold = CurrentDBPrefRec.DefSpotGold                       ' Input the Spot Price of Gold into CollectionProcessing Window
+                        MyCollectionProcessing.SpotSilver = CurrentDBPrefRec.DefSpotSilver         ' Input the Spot Price of Silver into CollectionProcessing Window
+                        MyCollectionProcessing.SpotPlatinum = CurrentDBPrefRec.DefSpotPlatinum      'Input the Spot Price of Platinum into CollectionProcessing Window
+                        MyCollectionProcessing.SpotPalladium = CurrentDBPrefRec.DefSpotPalladium       'Input the Spot Price of Palladium into CollectionProcessing Window
                         MyCollectionProcessing.AltLowerValue = CurrentDBPrefRec.DefAltVal(0)                    'Input the Alternative Lower Value for Coin Values into CollectionProcessing Window
                         MyCollectionProcessing.AltBullionValue = CurrentDBPrefRec.DefAltVal(1)              'Input the Alternative Bullion Value for Coin Values into CollectionProcessing Window
                         MyCollectionProcessing.AltFaceValue = CurrentDBPrefRec.DefAltVal(2)                     'Input the Alternative Face Value for Coin Values into CollectionProcessing Window
@@ -134,7 +134,7 @@ Partial Public Class CollectAsst8
                 Try
                     CheckVal = MyDispWin.CheckContents("Update Manager")
                     If CheckVal = True Then
-                        MyDispWin.ReOpen = CStr(True)
+                        MyDispWin.ReOpen = True
                         Proced = True
                         MyDispWin.Focus()
                     End If
@@ -150,7 +150,7 @@ Partial Public Class CollectAsst8
                 MyUpdate.Text = "Update Manager"
                 MyUpdate.Contents = "Update Manager"
                 MyUpdate.Group = "Menu"
-                MyUpdate.ReOpen = CStr(False)
+                MyUpdate.ReOpen = False
                 MyUpdate.MainDir = MyGblMainDirectory
                 AddHandler MyUpdate.DisplayWebSub, AddressOf GetSubscriptions
                 MyUpdate.Show()
@@ -271,8 +271,7 @@ Partial Public Class CollectAsst8
         ' Task Performed: A new file name is being defined
         ' CurrentFileName - will hold the complete file path of the collection being renamed
         Dim curTemp As String
-        Dim dispWin2 As DisplayWin.DisplayWin
-        Dim dispWin3 As DisplayWin.DisplayWin
+        Dim ChildWindow As DisplayWin.DisplayWin
 
         Try
             curTemp = e.Item.Group.Text
@@ -281,10 +280,9 @@ Partial Public Class CollectAsst8
 
             Try
                 ' Close every open child window
-                For Each dispWin2 In Me.MdiChildren
-                    dispWin3 = dispWin2
+                For Each ChildWindow In Me.MdiChildren
                     MyRecentCollectionName = ""
-                    dispWin3.Close()
+                    ChildWindow.Close()
                 Next
                 'We are renaming so set true.
                 Me.RenameActive = True
@@ -370,7 +368,7 @@ Partial Public Class CollectAsst8
                 Try
                     CheckVal = MyDispWin.CheckContents(ToolName)
                     If CheckVal = True Then
-                        MyDispWin.ReOpen = CStr(True)
+                        MyDispWin.ReOpen = True
                         Proced = True
                         MyDispWin.Focus()
                         ' Unlike the other openers, this stops at the first matching window.
@@ -388,7 +386,7 @@ Partial Public Class CollectAsst8
                 MyDispHugeGallery.Text = "Collector Image Libraries - " & ToolName
                 MyDispHugeGallery.Contents = ToolName
                 MyDispHugeGallery.Group = "Menu"
-                MyDispHugeGallery.ReOpen = CStr(False)
+                MyDispHugeGallery.ReOpen = False
                 MyDispHugeGallery.MainDir = MyGblMainDirectory
                 MyDispHugeGallery.Version = ActualVersion
                 MyDispHugeGallery.Show()
@@ -433,7 +431,7 @@ Partial Public Class CollectAsst8
                     ' clicked.
                     CheckVal = MyDispWin.CheckContents("Collection Reports")
                     If CheckVal = True Then
-                        MyDispWin.ReOpen = CStr(True)
+                        MyDispWin.ReOpen = True
                         Proced = True
                         MyDispWin.Focus()
                     End If
@@ -449,7 +447,7 @@ Partial Public Class CollectAsst8
                 MyCoinView.Text = eCaller
                 MyCoinView.Contents = "Collection Reports"
                 MyCoinView.Group = "Menu"
-                MyCoinView.ReOpen = CStr(False)
+                MyCoinView.ReOpen = False
                 MyCoinView.UserIndex = MyCurrentUserIndex
                 MyCoinView.CollectibleType = Me.RecentCollectionType
                 MyCoinView.GblMainDirectory = MyGblMainDirectory

@@ -421,8 +421,6 @@ Partial Public Class CollectAsst8
     ''' With no recent collection name, nothing happens.
     ''' </summary>
     Private Sub AddTop100()
-        Dim e As System.EventArgs
-        e = New System.EventArgs
         If MyRecentCollectionName <> "" Then
             Dim ItemName As String = ""
             Dim ItemGradeName As String = ""
@@ -493,7 +491,6 @@ Partial Public Class CollectAsst8
     'This function updates and/opens the display
     Private Sub DisplayAnimator(ByVal Caller As String)
         Dim DupForm As Boolean
-        Dim TempForm As DisplayWin.DisplayWin
         Dim ChildFormTL As DisplayTimeline.DisplayTimeline
         Dim ChildFormSpec As DisplaySpec.DisplaySpec
         Dim ChildFormSpec2 As DisplaySpec.DisplaySpec
@@ -504,10 +501,9 @@ Partial Public Class CollectAsst8
                 Try ' bring it to the front if already open
                     Matches = ChildForm.CheckContents(Caller)
                     If Matches = True Then
-                        TempForm = ChildForm
                         DupForm = True
-                        TempForm.ReOpen = True
-                        TempForm.Focus()
+                        ChildForm.ReOpen = True
+                        ChildForm.Focus()
                     End If
                 Catch ex As Exception
                 End Try

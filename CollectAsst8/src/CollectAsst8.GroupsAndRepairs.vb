@@ -473,14 +473,12 @@ Partial Public Class CollectAsst8
             For Each ndwin As DisplayWin.DisplayWin In Me.MdiChildren
                 Dim retrn As Boolean = ndwin.CheckContents("Troubleshoot and Repair")
                 If retrn = True Then
-                    Dim simpleWin As DisplayWin.DisplayWin = ndwin ' Set window to current child
                     findFound = True
-                    simpleWin.ReOpen = True
-                    simpleWin.Focus()
+                    ndwin.ReOpen = True
+                    ndwin.Focus()
                 Else
-                    Dim simpleWin As DisplayWin.DisplayWin = ndwin ' Set window to current child
                     ' Every child window other than the repair window is closed.
-                    simpleWin.Close()
+                    ndwin.Close()
                 End If
             Next
             If findFound = False Then
@@ -569,11 +567,10 @@ Partial Public Class CollectAsst8
     Private Sub ExportDataToMobileDevicesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             For Each ndwin As DisplayWin.DisplayWin In Me.MdiChildren
-                Dim simpleWin As DisplayWin.DisplayWin = ndwin ' Set window to current child
                 ' All child windows are closed and the current collection name is cleared before
                 ' the export starts with the Coin type.
                 MyRecentCollectionName = ""
-                simpleWin.Close()
+                ndwin.Close()
             Next
             MyRecentCollectionType = "Coin"
             CollectionProcCommon("Export To Mobile")

@@ -30,7 +30,7 @@ Partial Public Class CollectAsst8
                 ' to the next child.
                 Try
                     If TestDisplay.CheckContents("Standard Database") = True Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         ' A found window is flagged with ReOpen True; a newly created one starts
                         ' with ReOpen False.
@@ -121,7 +121,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("Collection History and Summary") = True Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()
@@ -167,7 +167,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("Collectors Assistant Summary Data") = True Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()
@@ -213,7 +213,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("Backup and Restore") = True Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()
@@ -292,7 +292,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("Search") Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()
@@ -360,7 +360,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("Search") Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()
@@ -511,7 +511,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("2D Report Generator") = True Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()

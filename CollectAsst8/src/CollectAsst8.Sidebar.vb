@@ -39,8 +39,7 @@ Partial Public Class CollectAsst8
                         ' preference screen can open at the largest size seen. A child that is not
                         ' a DisplayWin throws on the cast, and the empty catch then ends the loop
                         ' and leaves the remaining windows open.
-                        For Each MyDisplayWindow As DisplayWin.DisplayWin In MdiChildren
-                            Dim DisplayWindow As DisplayWin.DisplayWin = MyDisplayWindow
+                        For Each DisplayWindow As DisplayWin.DisplayWin In MdiChildren
                             MyRecentCollectionName = ""
 
                             If DisplayWindow.Height > BigHeight Then
@@ -63,8 +62,7 @@ Partial Public Class CollectAsst8
                         Try
                             BigHeight = 0
                             BigWidth = 0
-                            For Each MyDisplayWindow As DisplayWin.DisplayWin In MdiChildren
-                                Dim DisplayWindow As DisplayWin.DisplayWin = MyDisplayWindow
+                            For Each DisplayWindow As DisplayWin.DisplayWin In MdiChildren
                                 MyRecentCollectionName = ""
 
 
@@ -106,8 +104,7 @@ Partial Public Class CollectAsst8
         Try
             ' Every matching window is focused, not just the first. A window that fails its check
             ' is skipped rather than stopping the search.
-            For Each MyDisplayWindow As DisplayWin.DisplayWin In MdiChildren
-                Dim DisplayWindow As DisplayWin.DisplayWin = MyDisplayWindow
+            For Each DisplayWindow As DisplayWin.DisplayWin In MdiChildren
                 Try
                     Dim winResult As Boolean
                     ' Selects on the item's name, not on ItemType, so the database window opens
@@ -134,8 +131,7 @@ Partial Public Class CollectAsst8
                 ' With window management on, every window except the standard database is closed
                 ' before a new one opens.
                 If CurrentDBPrefRec.DefWindowMgmt Then
-                    For Each MyDisplayWindow As DisplayWin.DisplayWin In MdiChildren
-                        Dim DisplayWindow As DisplayWin.DisplayWin = MyDisplayWindow
+                    For Each DisplayWindow As DisplayWin.DisplayWin In MdiChildren
                         Dim winResult As Boolean
                         winResult = DisplayWindow.CheckContents("Standard Database")
                         If Not winResult Then
@@ -286,8 +282,7 @@ Partial Public Class CollectAsst8
     Private Sub DisplayUserFeatures(ByVal GroupName As String, ByVal ItemName As String)
         Dim found As Boolean = False
         Try
-            For Each MyDisplayWindow As DisplayWin.DisplayWin In MdiChildren
-                Dim DisplayWindow As DisplayWin.DisplayWin = MyDisplayWindow
+            For Each DisplayWindow As DisplayWin.DisplayWin In MdiChildren
                 Try
                     Dim winResult As Boolean
                     winResult = DisplayWindow.CheckContents(UBar.ActiveItem.Text)

@@ -105,11 +105,9 @@ Partial Public Class CollectAsst8
                 File.Exists(MyGblMainDirectory + "Video\currency.vsd") Then
                 ' OpenRead throws if the image is missing, and the outer catch then abandons the
                 ' rest of Load.
-                Dim cimage As Image = System.Drawing.Image.FromStream(File.OpenRead(MyGblMainDirectory & "backgroundcoin.jpg"))
-                Me.BackgroundImage = cimage
+                Me.BackgroundImage = System.Drawing.Image.FromStream(File.OpenRead(MyGblMainDirectory & "backgroundcoin.jpg"))
             Else
-                Dim mimage As Image = System.Drawing.Image.FromStream(File.OpenRead(MyGblMainDirectory & "backgroundmulti.jpg"))
-                Me.BackgroundImage = mimage
+                Me.BackgroundImage = System.Drawing.Image.FromStream(File.OpenRead(MyGblMainDirectory & "backgroundmulti.jpg"))
             End If
 
             'Check to see if user prefs do not exist or if they are already converted, then do nothing more
