@@ -18,7 +18,7 @@ Partial Public Class CollectAsst8
     ''' Refreshes the active group's item list from the collection files in the current group
     ''' folder. The last two groups of the bar are never refreshed here.
     ''' </summary>
-    Private Sub UpdateUserList(ByVal sender As Object)
+    Private Sub RefreshGroupCollections(ByVal sender As Object)
         Try
             Dim index As Integer
             index = UBar.ActiveItem.Group.Index
@@ -385,7 +385,7 @@ Partial Public Class CollectAsst8
             ReDim MyCollectionInfo.CollTotalItems(0)
             ReDim MyCollectionInfo.CollTotalValues(0)
             ' Slot 0 of each array stays unused and names start at slot 1, matching
-            ' UpdateUserList.
+            ' RefreshGroupCollections.
             CollTypeList = ArrayList.Adapter(My.Computer.FileSystem.GetFiles(Trim(MyGblDataDirectory) & MyCurrentGroupFolder))
             MyCollectionInfo.CollCount = CollTypeList.Count
             ReDim MyCollectionInfo.CollNames(CollTypeList.Count)

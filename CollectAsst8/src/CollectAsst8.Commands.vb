@@ -224,14 +224,14 @@ Partial Public Class CollectAsst8
 
     Private Sub UBar_GroupEnteringEditMode(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinExplorerBar.CancelableGroupEventArgs) Handles UBar.GroupEnteringEditMode
         ' Task Performed: A group is about to be renamed
-        Dim curTemp As String
+        Dim GroupText As String
         Try
-            curTemp = e.Group.Text
-            Select Case curTemp
+            GroupText = e.Group.Text
+            Select Case GroupText
                 ' The message cancels editing, so a built-in group keeps its name and folder.
                 Case "My Collections", "My Home Inventory", "User Preferences"
                     MsgBox("You cannot change the group name of the My Collections, My Home Inventory, or User Preferences groups!")
-                    CurrentFileName = curTemp
+                    CurrentFileName = GroupText
                     e.Cancel = True
                 Case Else
                     CurrentFileName = e.Group.Text
@@ -270,11 +270,11 @@ Partial Public Class CollectAsst8
     Private Sub UBar_ItemEnteringEditMode(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinExplorerBar.CancelableItemEventArgs) Handles UBar.ItemEnteringEditMode
         ' Task Performed: A new file name is being defined
         ' CurrentFileName - will hold the complete file path of the collection being renamed
-        Dim curTemp As String
+        Dim GroupText As String
         Dim ChildWindow As DisplayWin.DisplayWin
 
         Try
-            curTemp = e.Item.Group.Text
+            GroupText = e.Item.Group.Text
             'This is the old item name, if there is a need to change the name of the Collection we need to be able to find the old one to find the old name.
             OldName = e.Item.Text
 
@@ -289,7 +289,7 @@ Partial Public Class CollectAsst8
 
                 ' Get the complete path name of the item (collection)
                 ' being renamed and assign this name to CurrentFileName
-                Select Case curTemp
+                Select Case GroupText
                     Case "My Collections"
                         ' Both branches build the same path. For group folder "Coins" and item
                         ' "Silver" the file is the data directory followed by "Coins\Silver.cl8".
@@ -333,12 +333,12 @@ Partial Public Class CollectAsst8
     End Sub
     Private Sub UBar_ItemRemoving(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinExplorerBar.CancelableItemEventArgs) Handles UBar.ItemRemoving
         ' Task Performed: Deletes the File on the Disk Drive
-        Dim curTemp As String
+        Dim GroupText As String
 
         Try
 
-            curTemp = e.Item.Group.Text
-            Select Case curTemp
+            GroupText = e.Item.Group.Text
+            Select Case GroupText
                 Case "Collection"
                     ' If the delete throws, the removal is cancelled and the item stays with its
                     ' file.

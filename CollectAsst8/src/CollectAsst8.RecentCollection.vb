@@ -16,18 +16,18 @@ Partial Public Class CollectAsst8
 
         Get
             RecentCollectionName = ""
-            Dim MyTabWithFocus As DisplayWin.DisplayWin
+            Dim ChildWindow As DisplayWin.DisplayWin
             Dim MyFound As Boolean
             Try
                 MyFound = False
                 ' Each child is cast to DisplayWin, so a child of another type throws here, and
                 ' the Catch then treats the name as not found and clears it.
-                For Each MyTabWithFocus In Me.MdiChildren
+                For Each ChildWindow In Me.MdiChildren
                     ' Only the lookup uses the trimmed name; the stored value is returned
                     ' untrimmed.
-                    MyFound = MyTabWithFocus.CheckContents(Trim(MyRecentCollectionName))
+                    MyFound = ChildWindow.CheckContents(Trim(MyRecentCollectionName))
                     If MyFound = True Then Exit For
-                Next MyTabWithFocus
+                Next ChildWindow
                 If MyFound = True Then
                     RecentCollectionName = MyRecentCollectionName
                 Else

@@ -254,7 +254,7 @@ Partial Public Class CollectAsst8
                             AddHandler .IDCoinAndGrade, AddressOf UpdateGraderInfo
                             AddHandler .DisplayValueHistory, AddressOf DisplayValueCharts
                             AddHandler .UpdateStatus, AddressOf UpdateActiveCollection
-                            AddHandler .UpdateUsers, AddressOf UpdateUserList
+                            AddHandler .UpdateUsers, AddressOf RefreshGroupCollections
                             AddHandler .PrintLabels, AddressOf PrintLabelsStart
                             AddHandler .BigPicture, AddressOf DisplayBigPicture
                             AddHandler .AddSubItem, AddressOf AddSubItemToCollection
