@@ -478,13 +478,12 @@ Partial Public Class CollectAsst8
                     ' Closing flushes the writer, so the file is complete before the program is
                     ' launched.
                     Writer.Close()
-                    Dim GradeProcess As Process
                     Dim psi As ProcessStartInfo = New ProcessStartInfo
                     psi.FileName = "C:\CollectAsst\Grading Assistant\Grading Assistant.exe"
                     psi.Arguments = ""
                     psi.WorkingDirectory = "C:\CollectAsst\Grading Assistant"
                     psi.WindowStyle = ProcessWindowStyle.Normal
-                    GradeProcess = Process.Start(psi)
+                    Process.Start(psi)
                 Else
                     MsgBox("Grading Assistant not installed on this computer!", MsgBoxStyle.Exclamation)
                 End If

@@ -461,13 +461,13 @@ Partial Public Class CollectAsst8
     ''' </summary>
     Private Sub CoinToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CoinToolStripMenuItem.Click
         Try
-            Dim frm, TmpForm As Form
+            Dim frm As Form
             For Each frm In Me.MdiChildren
-                Dim TmpForm1 As DisplayWin.DisplayWin = CType(frm, DisplayWin.DisplayWin)
+                Dim ChildWindow As DisplayWin.DisplayWin = CType(frm, DisplayWin.DisplayWin)
                 MyRecentCollectionName = ""
                 ' MdiChildren returns an array, so closing windows inside this loop does not
                 ' change the list being walked.
-                TmpForm1.Close()
+                ChildWindow.Close()
             Next
             MyRecentCollectionName = ""
             MyRecentCollectionType = "Coin"
@@ -478,11 +478,11 @@ Partial Public Class CollectAsst8
     End Sub
     Private Sub CurrencyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CurrencyToolStripMenuItem.Click
         Try
-            Dim frm, TmpForm As Form
+            Dim frm As Form
             For Each frm In Me.MdiChildren
-                Dim TmpForm1 As DisplayWin.DisplayWin = CType(frm, DisplayWin.DisplayWin)
+                Dim ChildWindow As DisplayWin.DisplayWin = CType(frm, DisplayWin.DisplayWin)
                 MyRecentCollectionName = ""
-                TmpForm1.Close()
+                ChildWindow.Close()
             Next
             MyRecentCollectionName = ""
             MyRecentCollectionType = "Currency"
