@@ -306,7 +306,7 @@ Partial Public Class CollectAsst8
     End Sub
     Private Sub ValidateAllCollections()
         ' True here means collectType matched one of the defined collectible types.
-        Dim newCollectibleType As Boolean
+        Dim knownCollectibleType As Boolean
         Dim iCount As Integer
         Dim numRecs As Long
         Dim countA As Integer
@@ -348,7 +348,7 @@ Partial Public Class CollectAsst8
                     collect.DB_V5CB0DBInit()
                     collect.DBFileGetHdr()
                     collectHeader = collect.CollectHeaderDBRec
-                    newCollectibleType = False
+                    knownCollectibleType = False
                     'see if the collectible has an actual type and match it to collection
                     collectibleType = Trim(collectHeader.CollectibleTypeName)
                     collectType = Trim(collectHeader.CollectType)
@@ -363,17 +363,17 @@ Partial Public Class CollectAsst8
                     Else
                         ' With no types defined, this loop never runs, so the first collection
                         ' triggers the prompt.
-                        newCollectibleType = False
+                        knownCollectibleType = False
                         For countA = 0 To UDSCollectibles.Rows.Count - 1
                             If Trim(UDSCollectibles.Rows(countA).GetCellValue(0)) = collectType Then
-                                newCollectibleType = True
+                                knownCollectibleType = True
                                 Exit For
                             End If
                         Next
                         ' The first unmatched collection stops the whole pass. Its name is kept in
                         ' RepairFileName for FixHeader, and files after it are not checked until
                         ' the pass is run again.
-                        If newCollectibleType = False Then
+                        If knownCollectibleType = False Then
                             RepairFileName = collectibleName
                             UGBPassword.Visible = True
                             UBEnter.Enabled = True
@@ -403,7 +403,7 @@ Partial Public Class CollectAsst8
         Catch exp As Exception
             ' This outer handler covers a failure to list the group folder.
             errSM.ErrorCaller = "CollectAsst: ValidateCollectibles"
-            errSM.DisplaySilentMsg(7, 0)
+            errSM.DisplaySilentMsg(ErrorMsg.ErrorMsg.msError, ErrorMsg.ErrorMsg.msShow)
         End Try
     End Sub
     ''' <summary>
@@ -473,14 +473,12 @@ Partial Public Class CollectAsst8
             For Each ndwin As DisplayWin.DisplayWin In Me.MdiChildren
                 Dim retrn As Boolean = ndwin.CheckContents("Troubleshoot and Repair")
                 If retrn = True Then
-                    Dim simpleWin As DisplayWin.DisplayWin = ndwin ' Set window to current child
                     findFound = True
-                    simpleWin.ReOpen = True
-                    simpleWin.Focus()
+                    ndwin.ReOpen = True
+                    ndwin.Focus()
                 Else
-                    Dim simpleWin As DisplayWin.DisplayWin = ndwin ' Set window to current child
                     ' Every child window other than the repair window is closed.
-                    simpleWin.Close()
+                    ndwin.Close()
                 End If
             Next
             If findFound = False Then
@@ -517,8 +515,7 @@ Partial Public Class CollectAsst8
     Private Sub CheckForMobileDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(MyGblMainDirectory & "\transfer\CAAllCollectionsFromMobile.txt") Then
             Dim mergeIn As Integer = MsgBox("Mobile Data Found, Do you wish us to merge with data in Collector's Assistant?", MsgBoxStyle.YesNo)
-            ' 6 is the Yes result of MsgBox.
-            If mergeIn = 6 Then
+            If mergeIn = MsgBoxResult.Yes Then
                 reconcileImportedData()
             End If
         Else
@@ -570,11 +567,10 @@ Partial Public Class CollectAsst8
     Private Sub ExportDataToMobileDevicesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             For Each ndwin As DisplayWin.DisplayWin In Me.MdiChildren
-                Dim simpleWin As DisplayWin.DisplayWin = ndwin ' Set window to current child
                 ' All child windows are closed and the current collection name is cleared before
                 ' the export starts with the Coin type.
                 MyRecentCollectionName = ""
-                simpleWin.Close()
+                ndwin.Close()
             Next
             MyRecentCollectionType = "Coin"
             CollectionProcCommon("Export To Mobile")

@@ -18,7 +18,7 @@ Partial Public Class CollectAsst8
     ''' counts as a match when CheckContents accepts the same string that a new window gets as
     ''' Contents, so those two strings must stay equal.
     ''' </summary>
-    Private Sub DatabaseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DatabaseMenuItem.Click
+    Private Sub DatabaseMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DatabaseMenuItem.Click
         Dim WindowFound As Boolean = False
         Try
             Dim frm, TmpForm As Form
@@ -30,7 +30,7 @@ Partial Public Class CollectAsst8
                 ' to the next child.
                 Try
                     If TestDisplay.CheckContents("Standard Database") = True Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         ' A found window is flagged with ReOpen True; a newly created one starts
                         ' with ReOpen False.
@@ -111,7 +111,7 @@ Partial Public Class CollectAsst8
             AddingSubItem = -1
         End Try
     End Sub
-    Private Sub HistoryToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CreateHistoryRecordToolStripMenuItem1.Click, ViewHistoryToolStripMenuItem.Click
+    Private Sub CreateOrViewHistoryMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CreateHistoryRecordToolStripMenuItem1.Click, ViewHistoryToolStripMenuItem.Click
         Dim WindowFound As Boolean = False
         Try
             Dim frm, TmpForm As Form
@@ -121,7 +121,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("Collection History and Summary") = True Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()
@@ -167,7 +167,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("Collectors Assistant Summary Data") = True Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()
@@ -203,7 +203,7 @@ Partial Public Class CollectAsst8
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BackupMenuItem.Click
+    Private Sub BackupMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BackupMenuItem.Click
         Dim WindowFound As Boolean = False
         Try
             Dim frm, TmpForm As Form
@@ -213,7 +213,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("Backup and Restore") = True Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()
@@ -292,7 +292,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("Search") Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()
@@ -333,7 +333,7 @@ Partial Public Class CollectAsst8
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub NewSearchToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewSearchMenuItem.Click
+    Private Sub NewSearchMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewSearchMenuItem.Click
         OpenNewSearchWindow()
     End Sub
 
@@ -360,7 +360,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("Search") Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()
@@ -461,13 +461,13 @@ Partial Public Class CollectAsst8
     ''' </summary>
     Private Sub CoinToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CoinToolStripMenuItem.Click
         Try
-            Dim frm, TmpForm As Form
+            Dim frm As Form
             For Each frm In Me.MdiChildren
-                Dim TmpForm1 As DisplayWin.DisplayWin = CType(frm, DisplayWin.DisplayWin)
+                Dim ChildWindow As DisplayWin.DisplayWin = CType(frm, DisplayWin.DisplayWin)
                 MyRecentCollectionName = ""
                 ' MdiChildren returns an array, so closing windows inside this loop does not
                 ' change the list being walked.
-                TmpForm1.Close()
+                ChildWindow.Close()
             Next
             MyRecentCollectionName = ""
             MyRecentCollectionType = "Coin"
@@ -478,11 +478,11 @@ Partial Public Class CollectAsst8
     End Sub
     Private Sub CurrencyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CurrencyToolStripMenuItem.Click
         Try
-            Dim frm, TmpForm As Form
+            Dim frm As Form
             For Each frm In Me.MdiChildren
-                Dim TmpForm1 As DisplayWin.DisplayWin = CType(frm, DisplayWin.DisplayWin)
+                Dim ChildWindow As DisplayWin.DisplayWin = CType(frm, DisplayWin.DisplayWin)
                 MyRecentCollectionName = ""
-                TmpForm1.Close()
+                ChildWindow.Close()
             Next
             MyRecentCollectionName = ""
             MyRecentCollectionType = "Currency"
@@ -511,7 +511,7 @@ Partial Public Class CollectAsst8
                 TestDisplay = CType(frm, DisplayWin.DisplayWin)
                 Try
                     If TestDisplay.CheckContents("2D Report Generator") = True Then
-                        TmpForm = CType(frm, Form)
+                        TmpForm = frm
                         WindowFound = True
                         CType(TmpForm, DisplayWin.DisplayWin).ReOpen = True
                         TmpForm.Focus()

@@ -18,7 +18,7 @@ Partial Public Class CollectAsst8
     ''' Refreshes the active group's item list from the collection files in the current group
     ''' folder. The last two groups of the bar are never refreshed here.
     ''' </summary>
-    Private Sub UpdateUserList(ByVal sender As Object)
+    Private Sub RefreshGroupCollections(ByVal sender As Object)
         Try
             Dim index As Integer
             index = UBar.ActiveItem.Group.Index
@@ -132,17 +132,17 @@ Partial Public Class CollectAsst8
                 End Try
             Next
             If FormExists = False Then
-                Dim BGNewCollection As New ClassLibrary2.BigPicture
-                BGNewCollection.MdiParent = Me
-                BGNewCollection.Text = FileName
-                BGNewCollection.Contents = Trim(FileName)
-                BGNewCollection.Group = "Menu"
-                BGNewCollection.ReOpen = False
-                BGNewCollection.MagNum = Magnify
-                BGNewCollection.SlotNum = Slot
-                BGNewCollection.CollectibleType = CollectibleT
-                BGNewCollection.MainDir = MyGblMainDirectory
-                BGNewCollection.Show()
+                Dim BigPictureForm As New ClassLibrary2.BigPicture
+                BigPictureForm.MdiParent = Me
+                BigPictureForm.Text = FileName
+                BigPictureForm.Contents = Trim(FileName)
+                BigPictureForm.Group = "Menu"
+                BigPictureForm.ReOpen = False
+                BigPictureForm.MagNum = Magnify
+                BigPictureForm.SlotNum = Slot
+                BigPictureForm.CollectibleType = CollectibleT
+                BigPictureForm.MainDir = MyGblMainDirectory
+                BigPictureForm.Show()
             End If
         Catch ex As Exception
 
@@ -225,7 +225,6 @@ Partial Public Class CollectAsst8
         btnSort.Text = "Sort " & Mid(CollectibleName, 1, 9)
     End Sub
     Private Sub UpdateCurrentPreferences()
-        Dim UserPrefDBInidata As New ArrayList
         ' This array size survives only when no record is loaded below, because a loaded record
         ' replaces CurrentDBPrefRec entirely.
         ReDim CurrentDBPrefRec.DefAltVal(3)
@@ -386,7 +385,7 @@ Partial Public Class CollectAsst8
             ReDim MyCollectionInfo.CollTotalItems(0)
             ReDim MyCollectionInfo.CollTotalValues(0)
             ' Slot 0 of each array stays unused and names start at slot 1, matching
-            ' UpdateUserList.
+            ' RefreshGroupCollections.
             CollTypeList = ArrayList.Adapter(My.Computer.FileSystem.GetFiles(Trim(MyGblDataDirectory) & MyCurrentGroupFolder))
             MyCollectionInfo.CollCount = CollTypeList.Count
             ReDim MyCollectionInfo.CollNames(CollTypeList.Count)
@@ -446,7 +445,6 @@ Partial Public Class CollectAsst8
         End Try
     End Sub
     Private Sub GradingAssisantIIToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GradingAssisantIIToolStripMenuItem.Click
-        Dim currentcoll As New Microsoft.VisualBasic.FileIO.FileSystem
         Try
             UEGNewUser.Visible = False
             ' The flag is set only when the folder is there. Otherwise nothing is opened.
@@ -461,7 +459,6 @@ Partial Public Class CollectAsst8
         End Try
     End Sub
     Private Sub GradingAssistantToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GradingAssistantToolStripMenuItem.Click
-        Dim currentcoll As New Microsoft.VisualBasic.FileIO.FileSystem
         Try
             UEGNewUser.Visible = False
             GraderOpen = True
@@ -481,13 +478,12 @@ Partial Public Class CollectAsst8
                     ' Closing flushes the writer, so the file is complete before the program is
                     ' launched.
                     Writer.Close()
-                    Dim GradeProcess As Process
                     Dim psi As ProcessStartInfo = New ProcessStartInfo
                     psi.FileName = "C:\CollectAsst\Grading Assistant\Grading Assistant.exe"
                     psi.Arguments = ""
                     psi.WorkingDirectory = "C:\CollectAsst\Grading Assistant"
                     psi.WindowStyle = ProcessWindowStyle.Normal
-                    GradeProcess = Process.Start(psi)
+                    Process.Start(psi)
                 Else
                     MsgBox("Grading Assistant not installed on this computer!", MsgBoxStyle.Exclamation)
                 End If

@@ -15,8 +15,8 @@ Partial Public Class CollectAsst8
         ' password, "Select " picks a type, and any other caption creates a new collection.
         ' Captions such as "Enter a name for the new collection" must not start with either
         ' prefix.
-        Dim MyClicked As String = Mid(UGBPassword.Text, 1, 7)
-        If MyClicked = "Enter P" Then
+        Dim CaptionPrefix As String = Mid(UGBPassword.Text, 1, 7)
+        If CaptionPrefix = "Enter P" Then
             ' Both sides are trimmed, so leading and trailing spaces are ignored, but the
             ' comparison is case-sensitive.
             If Trim(UTEPass.Text) = Trim(CurrentDBPrefRec.DefPassword) Then
@@ -50,7 +50,7 @@ Partial Public Class CollectAsst8
             End If
             Exit Sub
         End If
-        If MyClicked = "Select " Then
+        If CaptionPrefix = "Select " Then
             Dim selectedType As String = Trim(UCECollectibleType.Text)
             ' An empty type or the "select..." placeholder is rejected. The six-character check is
             ' case-sensitive.
@@ -180,7 +180,7 @@ Partial Public Class CollectAsst8
                     Exit Select
             End Select
             If GoodToGo = True Then
-                DatabaseToolStripMenuItem_Click(sender, e)
+                DatabaseMenuItem_Click(sender, e)
             Else
                 'Add the items to the open collection.
                 If Me.MyRecentCollectionName <> "" Then
@@ -209,7 +209,7 @@ Partial Public Class CollectAsst8
             End If
         Catch ex As Exception
             errSM.ErrorCaller = "CollectAsst: AddItemsToCollection " & ex.Message
-            errSM.DisplaySilentMsg(7, 0)
+            errSM.DisplaySilentMsg(ErrorMsg.ErrorMsg.msError, ErrorMsg.ErrorMsg.msShow)
         End Try
 
     End Sub
@@ -410,11 +410,11 @@ Partial Public Class CollectAsst8
                     Exit Select
             End Select
             ' Stored before either branch, so it still holds AddPlace when
-            ' DatabaseToolStripMenuItem_Click runs. Only the open-collection branch resets it,
+            ' DatabaseMenuItem_Click runs. Only the open-collection branch resets it,
             ' whether the add succeeds or a child throws.
             AddingSubItem = AddPlace
             If GoodToGo = True Then
-                DatabaseToolStripMenuItem_Click(sender, e)
+                DatabaseMenuItem_Click(sender, e)
             Else
                 'Add the items to the open collection.
                 If Me.MyRecentCollectionName <> "" Then
@@ -558,8 +558,6 @@ Partial Public Class CollectAsst8
         Next MyForm
     End Sub
     Private Sub UpdateLink(ByVal passedLink As String)
-        Dim PassedFullText As String
-        PassedFullText = passedLink
         ' Set by ShowWebBrowser. When true, the link is attached as new; otherwise it replaces the
         ' existing link.
         If AddNewLink = True Then
@@ -570,7 +568,7 @@ Partial Public Class CollectAsst8
                     Dim goodItem As Boolean = MyForm.CheckContents(Me.MyRecentCollectionName)
                     If goodItem = True Then
                         Dim DForm As DisplayCollect.DisplayCollect = CType(MyForm, DisplayCollect.DisplayCollect)
-                        DForm.AttachLink(PassedFullText)
+                        DForm.AttachLink(passedLink)
                         Exit For
                     End If
                 Catch ex As Exception
@@ -587,7 +585,7 @@ Partial Public Class CollectAsst8
                         Dim goodItem As Boolean = MyForm.CheckContents(Me.MyRecentCollectionName)
                         If goodItem = True Then
                             Dim DForm As DisplayCollect.DisplayCollect = CType(MyForm, DisplayCollect.DisplayCollect)
-                            DForm.ModifyLink(PassedFullText)
+                            DForm.ModifyLink(passedLink)
                             Exit For
                         End If
                     Catch ex As Exception
